@@ -747,6 +747,7 @@ Module GlobalerCode
 
         'INI überprüfen und ggf. anlegen
         If fi.Exists = False Then
+            fi.Directory.Create()
             fs = File.Create("C:\Users\Public\Documents\Belvora Radebeul\M208CC\M208CC.ini")
             fs.Close()
             sw = New StreamWriter("C:\Users\Public\Documents\Belvora Radebeul\M208CC\M208CC.ini", False, System.Text.Encoding.UTF8)

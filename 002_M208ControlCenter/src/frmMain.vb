@@ -125,7 +125,7 @@ Partial Public Class frmMain
     ''' A plain Public field, not WithEvents, because a TreeNode raises no events of its own. Node
     ''' clicks and selections arrive through tvDevices.
     ''' </summary>
-    Public tnDevices As System.Windows.Forms.TreeNode
+    Public tnDevices As New System.Windows.Forms.TreeNode
     ''' <summary>
     ''' Byte holds 0 to 255 and reads 0 until assigned. Only channels 1 to 8 have controls on this
     ''' form, so any count above 8 has no matching controls.

@@ -24,7 +24,7 @@ Public Class M208
     ''' Every on/off command sends this as the digit 1 or 0.
     ''' </summary>
     Public Enum Switch As Byte
-        activ = 1
+        [ON] = 1
         off = 0
     End Enum
 
