@@ -16,7 +16,7 @@ Public Module Gui
     Private Started As Boolean
 
     ''' <summary>The folder the program runs in; its settings file lands below it.</summary>
-    Public WorkDir As String = Path.Combine(Path.GetTempPath(), "m208cc-tests")
+    Public WorkDir As String = Path.Combine(Path.GetTempPath(), "m208cc-tests-" & Process.GetCurrentProcess().Id)
 
     Public ReadOnly Property IniFile As String
         Get
