@@ -127,8 +127,9 @@ Partial Public Class frmMain
         Dim intRow As Integer = dgvChannels.CurrentCell.RowIndex
         Dim intColumn As Integer = dgvChannels.CurrentCell.ColumnIndex
 
-        ' Clicks on the last grid row are ignored.
-        If intRow + 1 = dgvChannels.Rows.Count Then Exit Sub
+        ' A row index equal to the table's row count is the grid's empty new-row line, which has
+        ' no channel.
+        If intRow = dtChannels.Rows.Count Then Exit Sub
 
         Dim rowChannel As DataRow = dtChannels.NewRow
         Dim radEXP As RadioButton
