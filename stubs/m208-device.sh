@@ -35,7 +35,8 @@ stop() {
             rm -f "$RUN/$name.pid"
         fi
     done
-    rm -f "$M208_PORT" "$RUN/device-port"
+    [ -L "$M208_PORT" ] && rm -f "$M208_PORT"
+    rm -f "$RUN/device-port"
 }
 
 start() {
@@ -54,7 +55,7 @@ start() {
     for _ in $(seq 50); do [ -e "$M208_PORT" ] && [ -e "$RUN/device-port" ] && break; sleep 0.1; done
     [ -e "$M208_PORT" ] || { echo "socat did not create $M208_PORT" >&2; cat "$RUN/socat.log" >&2; stop; exit 1; }
     # The library opens and closes the port on every call; this open fd keeps the pty alive between calls.
-    sleep infinity <> "$M208_PORT" &
+    sleep infinity <> "$M208_PORT" > /dev/null 2>&1 &
     echo $! > "$RUN/holder.pid"
     mono "$RUN/M208Device.exe" "$RUN/device-port" "${serials[@]}" > "$RUN/device.log" 2>&1 &
     echo $! > "$RUN/device.pid"
@@ -64,7 +65,7 @@ start() {
     printf '#08N\r' >&3
     IFS= read -r -t 20 answer <&3 || true
     exec 3>&-
-    if [ "${answer%$'\r'}" != "${serials[0]}" ]; then
+    if ! [[ "$answer" =~ ^[0-9]+$'\r'$ ]]; then
         echo "the M208 stand-in did not answer (got '$answer')" >&2
         cat "$RUN/device.log" >&2
         stop

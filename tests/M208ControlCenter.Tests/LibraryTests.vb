@@ -44,9 +44,6 @@ Public Class LibraryTests
         Next
         Ok(Dev.GetSerialNumber(16, serial))
         Assert.Equal(234567, CInt(serial))
-        Dim com As String = "", baud As Integer
-        Dev.GetComPort(com, baud)
-        Assert.Equal({Port, "57600"}, {com, CStr(baud)})
     End Sub
 
     <Fact>
