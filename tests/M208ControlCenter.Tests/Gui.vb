@@ -40,7 +40,7 @@ Public Module Gui
         UiThread.IsBackground = True
         UiThread.Start()
         WaitFor(Function() FindMain() IsNot Nothing, "the main window")
-        WaitFor(Function() CBool(Main.Invoke(Function() Main.Cursor Is Cursors.Default)), "the end of frmMain_Load")
+        WaitFor(Function() CBool(Main.Invoke(Function() Main.Visible AndAlso Main.Cursor Is Cursors.Default)), "the end of frmMain_Load")
     End Sub
 
     ''' <summary>
