@@ -23,18 +23,23 @@ Public Class ChannelsProgram
         Device.SetComPort(Port, 57600)
         Device.GetNrOfChannels(0)
         Start()
-        If Ui(Function() M208ControlCenter.GlobalerCode.strComPort) <> Port Then
-            If Ui(Function() M208ControlCenter.GlobalerCode.dtDevices.Rows.Count) > 0 Then Reply("Yes")
-            Ui(Sub()
-                   Dim settings As M208ControlCenter.frmEinstellungen = M208ControlCenter.My.MyProject.Forms.frmEinstellungen
-                   settings.Show()
-                   settings.cbComPort.SelectedItem = Port
-                   settings.btnClose.PerformClick()
-               End Sub)
-        End If
-        If Ui(Function() M208ControlCenter.GlobalerCode.dtDevices.Rows.Count) = 0 Then Ui(Sub() F.btnLoad.PerformClick())
-        Assert.Equal(Port, Ui(Function() M208ControlCenter.GlobalerCode.strComPort))
-        Assert.Equal(16, Ui(Function() M208ControlCenter.GlobalerCode.dtChannels.Rows.Count))
+        Try
+            If Ui(Function() M208ControlCenter.GlobalerCode.strComPort) <> Port Then
+                If Ui(Function() M208ControlCenter.GlobalerCode.dtDevices.Rows.Count) > 0 Then Reply("Yes")
+                Ui(Sub()
+                       Dim settings As M208ControlCenter.frmEinstellungen = M208ControlCenter.My.MyProject.Forms.frmEinstellungen
+                       settings.Show()
+                       settings.cbComPort.SelectedItem = Port
+                       settings.btnClose.PerformClick()
+                   End Sub)
+            End If
+            If Ui(Function() M208ControlCenter.GlobalerCode.dtDevices.Rows.Count) = 0 Then Ui(Sub() F.btnLoad.PerformClick())
+            Assert.Equal(Port, Ui(Function() M208ControlCenter.GlobalerCode.strComPort))
+            Assert.Equal(16, Ui(Function() M208ControlCenter.GlobalerCode.dtChannels.Rows.Count))
+        Catch
+            [Stop]()
+            Throw
+        End Try
     End Sub
 
     ''' <summary>Puts a channel back to the stand-in's defaults (unit V also resets the sensitivity).</summary>
@@ -313,13 +318,14 @@ Public Class ChannelsTests
            End Sub)
     End Sub
 
-    ''' <summary>A click on the Channels grid (tab 3) at a channel's row.</summary>
+    ''' <summary>A click on the Channels grid (tab 3) at a channel's row; the refresh timer stays off.</summary>
     Private Shared Function GridClick(ByVal channel As Integer, ByVal column As Integer) As List(Of String)
         Return Dialog(Sub()
                           F.tcFormMain.SelectedIndex = 2
                           Dim r As Integer = F.dgvChannels.Rows.Cast(Of DataGridViewRow).First(Function(gr) CInt(gr.Cells(0).Value) = channel).Index
                           F.dgvChannels.CurrentCell = F.dgvChannels(column, r)
                           Raise(F.dgvChannels, "OnCellClick", New DataGridViewCellEventArgs(column, r))
+                          F.tDeviceChannelsUpdater.Enabled = False
                       End Sub)
     End Function
 

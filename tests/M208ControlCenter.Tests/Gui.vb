@@ -14,6 +14,7 @@ Public Module Gui
     Private UiThread As Thread
     Private Answerer As Thread
     Private Started As Boolean
+    Private Loaded As Boolean
 
     ''' <summary>The folder the program runs in; its settings file lands below it.</summary>
     Public WorkDir As String = Path.Combine(Path.GetTempPath(), "m208cc-tests-" & Process.GetCurrentProcess().Id)
@@ -35,12 +36,18 @@ Public Module Gui
             Answerer = New Thread(AddressOf AnswerLoop) With {.IsBackground = True}
             Answerer.Start()
         End If
-        UiThread = New Thread(Sub() M208ControlCenter.My.MyApplication.Main(New String() {}))
+        Loaded = False
+        ' Added after the program's own Load handler, so it runs when frmMain_Load has returned (under
+        ' Mono the form is visible with the default cursor before its Load even starts).
+        UiThread = New Thread(Sub()
+                                  AddHandler M208ControlCenter.My.MyProject.Forms.frmMain.Load, Sub() Loaded = True
+                                  M208ControlCenter.My.MyApplication.Main(New String() {})
+                              End Sub)
         UiThread.SetApartmentState(ApartmentState.STA)
         UiThread.IsBackground = True
         UiThread.Start()
         WaitFor(Function() FindMain() IsNot Nothing, "the main window")
-        WaitFor(Function() CBool(Main.Invoke(Function() Main.Visible AndAlso Main.Cursor Is Cursors.Default)), "the end of frmMain_Load")
+        WaitFor(Function() Loaded AndAlso CBool(Main.Invoke(Function() Main.Visible AndAlso Main.Cursor Is Cursors.Default)), "the end of frmMain_Load")
     End Sub
 
     ''' <summary>
