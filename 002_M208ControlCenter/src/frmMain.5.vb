@@ -553,7 +553,7 @@ Partial Public Class frmMain
                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
                 ' Geräte-TreeNode löschen
-                tnDevices.Nodes("M208 #" & Format(CInt(strSerial), "000000") & " ID" & CStr(byDevice)).Remove()
+                tnDevices.Nodes("M208 #" & dtDevices.Select("DeviceID = " & Device)(0)("Serialnumber") & " ID" & CStr(byDevice)).Remove()
 
                 'Datensätze zurücksetzen
 
@@ -576,6 +576,7 @@ Partial Public Class frmMain
 
                             Next o
                         Next n
+                        Exit For
                     End If
                 Next i
                 Return 1

@@ -1,0 +1,300 @@
+Imports System.IO
+Imports System.Reflection
+Imports M208ControlCenter
+
+''' <summary>Starts the program once for the Devices tab tests and ends it after them.</summary>
+Public Class DevicesProgram
+    Implements IDisposable
+
+    Public Sub New()
+        Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        [Stop]()
+    End Sub
+End Class
+
+''' <summary>
+''' B1-B14: the Devices tab of the default frmMain against the device stand-in on $M208_PORT. Every
+''' test begins with both stand-in devices (123456, 234567) loaded and device 1 shown.
+''' </summary>
+<Collection("Program")>
+Public Class DevicesTabTests
+    Implements IClassFixture(Of DevicesProgram)
+
+    Private ReadOnly Port As String = Environment.GetEnvironmentVariable("M208_PORT")
+
+    Public Sub New(ByVal program As DevicesProgram)
+        If Not Running Then Start()
+        If Ui(Function() GlobalerCode.strComPort) <> Port Then ChoosePort()
+        Assert.Contains("M208 devices found: 2.", Shown(Sub() F.btnLoad.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub B1_B3_LoadFillsEverythingClearEmptiesIt()
+        ' B3 by F7: tables, tree, serial list and port are emptied
+        Key(Keys.F7)
+        Assert.Equal(0, Ui(Function() F.dgvDevices.Rows.Count + F.dgvChannels.Rows.Count + F.dgvCalData.Rows.Count + F.tnDevices.Nodes.Count + F.cbSerNo.Items.Count))
+        Assert.False(Ui(Function() F.btnClear.Enabled Or F.btnRefresh.Enabled Or F.btnCheckTeds.Enabled Or F.gbKeylock.Enabled))
+        Assert.Equal("", Ui(Function() F.txtComPort.Text & F.txtNBR.Text & F.txtName.Text))
+        ' the root node loads while the list is empty: without a port it warns and opens Settings
+        Assert.Contains("No COM port is set", Shown(Sub() F.tvDevices.SelectedNode = F.tnDevices))
+        Assert.True(Ui(Function() My.MyProject.Forms.frmEinstellungen.Visible))
+        ChoosePort()
+        Assert.Contains("M208 devices found: 2.", Shown(Sub() Key(Keys.F5)))
+        Assert.Equal({"123456", "234567"}, Ui(Function() F.cbSerNo.Items.Cast(Of String).ToArray()))
+        Assert.Equal({"M208 #123456 ID1", "M208 #234567 ID2"}, Ui(Function() F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()))
+        Assert.Equal("Channel 09 (CH1)|Channel 16 (CH8)", Ui(Function() F.tnDevices.Nodes(1).Nodes(0).Text & "|" & F.tnDevices.Nodes(1).Nodes(7).Text))
+        Assert.Equal("2|16|6", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.dgvChannels.Rows.Count & "|" & F.dgvCalData.Rows.Count))
+        Assert.Equal("M208 DEVICE 2|RMS|False|True|5|10|ON|26", Ui(Function() Row(1, 2, 5, 6, 7, 8, 9, 10, 12).Trim()))
+        Assert.Equal("9|234567|True|0|0.1000|V|False|5.000|False", Ui(Function() String.Join("|", From c In {0, 1, 3, 7, 8, 11, 12, 13, 14} Select F.dgvChannels(c, 8).Value)))
+        Assert.Equal("Correction value 20dB|+1.100|+1.170", Ui(Function() String.Join("|", From c In {0, 1, 8} Select F.dgvCalData(c, 1).Value)))
+        Assert.Equal("1|M208 DEVICE 1|123456|25°C|" & Port, Ui(Function() F.txtNBR.Text & "|" & F.txtName.Text.Trim() & "|" & F.cbSerNo.Text & "|" & F.txtTemp.Text & "|" & F.txtComPort.Text))
+        Assert.True(Ui(Function() F.btnClear.Enabled And F.btnRefresh.Enabled And F.btnCheckTeds.Enabled And F.gbKeylock.Enabled))
+        ' B3 by its button keeps nothing, and no device answering gives "not found"
+        Ui(Sub() F.btnClear.PerformClick())
+        Assert.Equal(0, Ui(Function() F.dgvDevices.Rows.Count))
+        ChoosePort()
+        StandIn("stop")
+        Try
+            Assert.Contains("No M208 found.", Shown(Sub() F.btnLoad.PerformClick()))
+            Assert.Equal(0, Ui(Function() F.dgvDevices.Rows.Count + F.tnDevices.Nodes.Count))
+        Finally
+            StandIn("start")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub B2_RefreshRereadsTheDeviceAndDropsAnotherOne()
+        ' a change made on the device itself shows after F6
+        Dim m208 As M208Libary.M208 = Library()
+        Assert.Equal(0, m208.SetKeylock(8, M208Libary.M208.Switch.ON))
+        Key(Keys.F6)
+        Assert.True(Ui(Function() F.rbKLon.Checked And CBool(F.dgvDevices(6, 0).Value)))
+        Assert.Equal(0, m208.SetKeylock(8, M208Libary.M208.Switch.off))
+        ' another device at ID 1: message, its row, channels and node go, the program stays
+        StandIn("start", "345678", "234567")
+        Try
+            Assert.Contains("Another device answers at this ID.", Shown(Sub() F.btnRefresh.PerformClick()))
+            Assert.True(Running)
+            Assert.Equal("2|234567", Ui(Function() Row(0, 0, 1)))
+            Assert.Equal("1|8|9", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.dgvChannels.Rows.Count & "|" & F.dgvChannels(0, 0).Value))
+            Assert.Equal({"M208 #234567 ID2"}, Ui(Function() F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()))
+        Finally
+            StandIn("start")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub B4_LoadTedsFillsTheTedsColumns()
+        Assert.Contains("TEDS sensors found: 4.", Shown(Sub() Key(Keys.F8)))
+        Assert.Equal("00042|01232|A|07|12345602|Y|0002|ACCEL SENSOR|2D12345602000000|00001000250B1234560002",
+                     Ui(Function() String.Join("|", From c In Enumerable.Range(15, 10) Select CStr(F.dgvChannels(c, 1).Value).Trim())))
+        Assert.Equal("-|-", Ui(Function() F.dgvChannels(15, 2).Value & "|" & F.dgvChannels(15, 15).Value))
+        Assert.Equal("0012", Ui(Function() F.dgvChannels(21, 9).Value))
+    End Sub
+
+    <Fact>
+    Public Sub B5_B8_B10_B12_SettingsAreSentAndShown()
+        Ui(Sub() F.rbPEAK.Checked = True)
+        Assert.Equal("PEAK|PEAK|PEAK", Ui(Function() Row(0, 5) & "|" & F.dgvChannels(10, 7).Value) & "|" & Reported(1)(3))
+        Ui(Sub() F.rbKLon.Checked = True)
+        Ui(Sub() F.rbBeepoff.Checked = True)
+        Assert.Equal("True|False|1|0", Ui(Function() Row(0, 6, 7)) & "|" & Reported(1)(2) & "|" & Reported(1)(5))
+        ' alternating display stops at the channel picked, and runs again
+        Ui(Sub() F.cbChNbr.SelectedIndex = 2)
+        Assert.Equal("3|True|False|3", Ui(Function() Row(0, 10) & "|" & F.rbADoff.Checked & "|" & F.cbChNbr.Enabled) & "|" & Reported(1)(4))
+        Ui(Sub() F.rbADon.Checked = True)
+        Assert.Equal("ON|True|ON", Ui(Function() Row(0, 10) & "|" & F.cbChNbr.Enabled) & "|" & Reported(1)(4))
+        ' overload limits: sensor 7, output 3, and back to 5 and 10 ("off" is sent as 0)
+        Ui(Sub() F.cbOLSensor.SelectedIndex = 4)
+        Ui(Sub() F.cbOLOutput.SelectedIndex = 0)
+        Assert.Equal("7|3|7|3", Ui(Function() Row(0, 8, 9)) & "|" & Reported(1)(6) & "|" & Reported(1)(7))
+        Ui(Sub() F.cbOLSensor.SelectedIndex = 2)
+        Ui(Sub() F.cbOLOutput.SelectedIndex = 7)
+        Assert.Equal("5|10|5|10", Ui(Function() Row(0, 8, 9)) & "|" & Reported(1)(6) & "|" & Reported(1)(7))
+        ' lock all only locks the controls of this device
+        Ui(Sub() F.rbLockall.Checked = True)
+        Assert.Equal("True|False|False", Ui(Function() Row(0, 13) & "|" & F.gbDisplayModus.Enabled & "|" & F.btnChangeName.Enabled))
+        Ui(Sub() F.rbUnlockall.Checked = True)
+        Assert.Equal("False|True", Ui(Function() Row(0, 13) & "|" & F.gbDisplayModus.Enabled))
+        Ui(Sub() F.rbRMS.Checked = True)
+        Ui(Sub() F.rbKLoff.Checked = True)
+        Ui(Sub() F.rbBeepon.Checked = True)
+        Assert.Equal("RMS|False|True|RMS|0|1", Ui(Function() Row(0, 5, 6, 7)) & "|" & Reported(1)(3) & "|" & Reported(1)(2) & "|" & Reported(1)(5))
+    End Sub
+
+    <Fact>
+    Public Sub B9_RenameTakesTheCleanedNameAndCancelOrEmptyKeepIt()
+        Reply("OK", "Rig-1b")
+        Ui(Sub() F.btnChangeName.PerformClick())
+        Assert.Equal("RIG 1B|RIG 1B|RIG 1B", Ui(Function() F.txtName.Text & "|" & Row(0, 2)) & "|" & Reported(1)(0).Trim())
+        Reply("Cancel")
+        Assert.Contains("Enter the new device name", Shown(Sub() Click(F.txtName)))
+        Reply("OK", "")
+        Ui(Sub() Click(F.txtName))
+        Assert.Equal("RIG 1B|RIG 1B", Ui(Function() F.txtName.Text) & "|" & Reported(1)(0).Trim())
+        Reply("OK", "M208 DEVICE 1")
+        Ui(Sub() F.btnChangeName.PerformClick())
+        Assert.Equal("M208 DEVICE 1", Reported(1)(0).Trim())
+    End Sub
+
+    <Fact>
+    Public Sub B11_TemperatureIsReadAndColouredByTheLimits()
+        Ui(Sub() Click(F.txtTemp))
+        Assert.Equal("25°C|25|Control", Ui(Function() F.txtTemp.Text & "|" & Row(0, 12) & "|" & F.txtTemp.BackColor.Name))
+        Dim settings As frmEinstellungen = Nothing
+        Ui(Sub() F.SettingsToolStripMenuItem1.PerformClick())
+        Ui(Sub() settings = My.MyProject.Forms.frmEinstellungen)
+        Try
+            Ui(Sub() settings.rbTMON.Checked = True)
+            Ui(Sub() Click(F.txtTemp))
+            Assert.Equal("LimeGreen|LimeGreen", Ui(Function() F.txtTemp.BackColor.Name & "|" & F.tnDevices.Nodes(0).BackColor.Name))
+            Reply("OK", "20")
+            Ui(Sub() Click(settings.txtULTemp))
+            Ui(Sub() Click(F.txtTemp))
+            Assert.Equal("Red|Red", Ui(Function() F.txtTemp.BackColor.Name & "|" & F.tnDevices.Nodes(0).BackColor.Name))
+        Finally
+            Reply("OK", "40")
+            Ui(Sub() Click(settings.txtULTemp))
+            Ui(Sub() settings.rbTMOFF.Checked = True)
+            Ui(Sub() settings.btnClose.PerformClick())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub B13_TheShownDeviceIsPickedByListTreeAndGrid()
+        Ui(Sub() F.cbSerNo.SelectedIndex = 1)
+        Assert.Equal("2|M208 DEVICE 2|26°C", Ui(Function() F.txtNBR.Text & "|" & F.txtName.Text.Trim() & "|" & F.txtTemp.Text))
+        Ui(Sub() F.tvDevices.SelectedNode = F.tnDevices.Nodes(0))
+        Assert.Equal("1", Ui(Function() F.txtNBR.Text))
+        CellClick(0, 1)
+        Assert.Equal("2", Ui(Function() F.txtNBR.Text))
+        ' the toggles act on the clicked device: display mode, key lock, beeper, temperature
+        CellClick(5, 0)
+        CellClick(6, 0)
+        CellClick(7, 0)
+        Assert.Equal("1|PEAK|True|False|PEAK|1|0", Ui(Function() F.txtNBR.Text & "|" & Row(0, 5, 6, 7)) & "|" & Reported(1)(3) & "|" & Reported(1)(2) & "|" & Reported(1)(5))
+        CellClick(5, 0)
+        CellClick(6, 0)
+        CellClick(7, 0)
+        Assert.Equal("RMS|False|True|RMS|0|1", Ui(Function() Row(0, 5, 6, 7)) & "|" & Reported(1)(3) & "|" & Reported(1)(2) & "|" & Reported(1)(5))
+        Ui(Sub() F.txtTemp.Text = "")
+        CellClick(12, 1)
+        Assert.Equal("2|26°C", Ui(Function() F.txtNBR.Text & "|" & F.txtTemp.Text))
+        ' lock all: the shown device by its buttons, another one only in the table
+        CellClick(13, 1)
+        Assert.Equal("True|True|False", Ui(Function() Row(1, 13) & "|" & F.rbLockall.Checked & "|" & F.gbKeylock.Enabled))
+        CellClick(13, 0)
+        Assert.Equal("2|True", Ui(Function() F.txtNBR.Text & "|" & Row(0, 13)))
+        Reply("Cancel")
+        Assert.Contains("Enter the new device name", Shown(Sub() CellClick(2, 0)))
+        Assert.Equal("1|True|False", Ui(Function() F.txtNBR.Text & "|" & F.rbLockall.Checked & "|" & F.btnChangeName.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub B14_DeviceErrorsShowTheirMessageAndRollBack()
+        StandIn("stop")
+        Try
+            ' port gone: 2, and every control goes back to what the device had
+            Dim shown As String = Shown(Sub()
+                                            F.rbPEAK.Checked = True
+                                            F.rbKLon.Checked = True
+                                            F.rbBeepoff.Checked = True
+                                            F.cbOLSensor.SelectedIndex = 0
+                                            Reply("OK", "NEW")
+                                            F.btnChangeName.PerformClick()
+                                        End Sub)
+            Assert.Equal(5, Split(shown, "COM port error: the port cannot be opened.").Length - 1)
+            Assert.Equal("RMS|False|True|5|M208 DEVICE 1", Ui(Function() Row(0, 5, 6, 7, 8, 2).Trim()))
+            Assert.True(Ui(Function() F.rbRMS.Checked And F.rbKLoff.Checked And F.rbBeepon.Checked And F.cbOLSensor.SelectedIndex = 2))
+            ' device 2 gone: no answer, 4; with one device found, device 2 is an invalid channel, 3
+            StandIn("start", "123456")
+            Ui(Sub() F.cbSerNo.SelectedIndex = 1)
+            Assert.Contains("The M208 does not answer (timeout).", Shown(Sub() F.rbADoff.Checked = True))
+            Assert.True(Ui(Function() F.rbADon.Checked And F.cbChNbr.Enabled))
+            Ui(Sub() F.cbSerNo.SelectedIndex = 0)
+            Key(Keys.F6)
+            Ui(Sub() F.cbSerNo.SelectedIndex = 1)
+            Assert.Contains("Invalid channel number.", Shown(Sub() Click(F.txtTemp)))
+        Finally
+            StandIn("start")
+        End Try
+        ' the other codes have their own messages
+        Dim messages As String = Shown(Sub()
+                                           For code As Byte = 1 To 8
+                                               GlobalerCode.ShowFehler(code)
+                                           Next
+                                       End Sub)
+        For Each text As String In {"An error occurred.", "Invalid value.", "TEDS error.", "The M208 is busy. Please try again."}
+            Assert.Contains(text, messages)
+        Next
+        Assert.Equal(8, Split(messages, "M208 Control Center").Length - 1)
+    End Sub
+
+    ' ---- helpers ----
+
+    ''' <summary>Chooses the stand-in's port in the Settings dialog, as the user does.</summary>
+    Private Sub ChoosePort()
+        Ui(Sub() F.SettingsToolStripMenuItem1.PerformClick())
+        Ui(Sub()
+               My.MyProject.Forms.frmEinstellungen.cbComPort.SelectedItem = Port
+               My.MyProject.Forms.frmEinstellungen.btnClose.PerformClick()
+           End Sub)
+    End Sub
+
+    Private Function Shown(ByVal action As Action) As String
+        Return String.Join(" | ", Dialog(action))
+    End Function
+
+    ''' <summary>Cells of device grid row r, joined by "|" (only inside Ui).</summary>
+    Private Function Row(ByVal r As Integer, ByVal ParamArray columns() As Integer) As String
+        Return String.Join("|", From c In columns Select CStr(F.dgvDevices(c, r).Value).Trim())
+    End Function
+
+    ''' <summary>Raises a protected On... method, as the control does on a user's click or key.</summary>
+    Private Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
+    Private Sub Click(ByVal ctl As Control)
+        Raise(ctl, "OnClick", EventArgs.Empty)
+    End Sub
+
+    Private Sub Key(ByVal k As Keys)
+        Ui(Sub() Raise(F, "OnKeyDown", New KeyEventArgs(k)))
+    End Sub
+
+    Private Sub CellClick(ByVal col As Integer, ByVal r As Integer)
+        Ui(Sub()
+               F.dgvDevices.CurrentCell = F.dgvDevices(col, r)
+               Raise(F.dgvDevices, "OnCellClick", New DataGridViewCellEventArgs(col, r))
+           End Sub)
+    End Sub
+
+    ''' <summary>A second library on the same port, to read what the stand-in now holds.</summary>
+    Private Function Library() As M208Libary.M208
+        Dim m208 As New M208Libary.M208 With {.byMaxChannel = 64}
+        m208.SetComPort(Port, 57600)
+        Return m208
+    End Function
+
+    Private Function Reported(ByVal d As Integer) As String()
+        Dim values() As String = {}
+        Assert.Equal(0, Library().GetDeviceParams(CByte(8 * d), values))
+        Return values
+    End Function
+
+    ''' <summary>stubs/m208-device.sh with these arguments, for $M208_PORT.</summary>
+    Private Sub StandIn(ByVal ParamArray args() As String)
+        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not File.Exists(Path.Combine(dir.FullName, "stubs/m208-device.sh"))
+            dir = dir.Parent
+        End While
+        Using p As Process = Process.Start(New ProcessStartInfo("bash", Path.Combine(dir.FullName, "stubs/m208-device.sh") & " " & String.Join(" ", args)) With {.UseShellExecute = False})
+            Assert.True(p.WaitForExit(120000))
+            Assert.Equal(0, p.ExitCode)
+        End Using
+    End Sub
+End Class
