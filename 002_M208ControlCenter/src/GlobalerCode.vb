@@ -126,6 +126,7 @@ Module GlobalerCode
 
         'Datagridview Devices
         With frmMain.dgvDevices
+            .AllowUserToAddRows = False
             .DataSource = dtDevices
             .Columns("DeviceID").HeaderText = "ID"
             .Columns("DeviceID").Frozen = True
@@ -171,6 +172,7 @@ Module GlobalerCode
 
         'Datagridview Chnnels
         With frmMain.dgvChannels
+            .AllowUserToAddRows = False
             .DataSource = dtChannels
             .Columns("Channelnumber").HeaderText = "Channel" & vbNewLine & "Number"
             .Columns("Channelnumber").Frozen = True
@@ -242,6 +244,7 @@ Module GlobalerCode
 
         'Datagridview Caldata
         With frmMain.dgvCalData
+            .AllowUserToAddRows = False
             .DataSource = dtCalData
             .Columns("ID").HeaderText = "ID"
             .Columns("ID").Frozen = True

@@ -552,6 +552,8 @@ Partial Public Class frmMain
             Next
             'Gerät neu anzeigen
             ShowDevice(txtNBR.Text, True)
+        Else
+            ShowFehler(byReturn)
         End If
 
     End Sub

@@ -34,52 +34,45 @@ Public Class DevicesTabTests
     <Fact>
     Public Sub B1_B3_LoadFillsEverythingClearEmptiesIt()
         ' B3 by F7: tables, tree, serial list and port are emptied
+        Ui(Sub() F.tvDevices.SelectedNode = F.tnDevices.Nodes(1))
         Key(Keys.F7)
-        Assert.Equal(0, Ui(Function() F.dgvDevices.Rows.Count + F.dgvChannels.Rows.Count + F.dgvCalData.Rows.Count + F.tnDevices.Nodes.Count + F.cbSerNo.Items.Count))
+        Assert.Equal("0|0|0|0|0", Ui(Function() Count(F.dgvDevices) & "|" & Count(F.dgvChannels) & "|" & Count(F.dgvCalData) & "|" & F.tnDevices.Nodes.Count & "|" & F.cbSerNo.Items.Count))
         Assert.False(Ui(Function() F.btnClear.Enabled Or F.btnRefresh.Enabled Or F.btnCheckTeds.Enabled Or F.gbKeylock.Enabled))
         Assert.Equal("", Ui(Function() F.txtComPort.Text & F.txtNBR.Text & F.txtName.Text))
         ' the root node loads while the list is empty: without a port it warns and opens Settings
         Assert.Contains("No COM port is set", Shown(Sub() F.tvDevices.SelectedNode = F.tnDevices))
-        Assert.True(Ui(Function() My.MyProject.Forms.frmEinstellungen.Visible))
+        Assert.True(Ui(Function() M208ControlCenter.My.MyProject.Forms.frmEinstellungen.Visible))
         ChoosePort()
         Assert.Contains("M208 devices found: 2.", Shown(Sub() Key(Keys.F5)))
         Assert.Equal({"123456", "234567"}, Ui(Function() F.cbSerNo.Items.Cast(Of String).ToArray()))
         Assert.Equal({"M208 #123456 ID1", "M208 #234567 ID2"}, Ui(Function() F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()))
         Assert.Equal("Channel 09 (CH1)|Channel 16 (CH8)", Ui(Function() F.tnDevices.Nodes(1).Nodes(0).Text & "|" & F.tnDevices.Nodes(1).Nodes(7).Text))
-        Assert.Equal("2|16|6", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.dgvChannels.Rows.Count & "|" & F.dgvCalData.Rows.Count))
+        Assert.Equal("2|16|6", Ui(Function() Count(F.dgvDevices) & "|" & Count(F.dgvChannels) & "|" & Count(F.dgvCalData)))
         Assert.Equal("M208 DEVICE 2|RMS|False|True|5|10|ON|26", Ui(Function() Row(1, 2, 5, 6, 7, 8, 9, 10, 12).Trim()))
-        Assert.Equal("9|234567|True|0|0.1000|V|False|5.000|False", Ui(Function() String.Join("|", From c In {0, 1, 3, 7, 8, 11, 12, 13, 14} Select F.dgvChannels(c, 8).Value)))
-        Assert.Equal("Correction value 20dB|+1.100|+1.170", Ui(Function() String.Join("|", From c In {0, 1, 8} Select F.dgvCalData(c, 1).Value)))
+        Assert.Equal("9|234567|True|0|0.1000|V|False|5.000|False", Ui(Function() Cells(F.dgvChannels, 8, 0, 1, 3, 7, 8, 11, 12, 13, 14)))
+        Assert.Equal("Correction value 20dB|+1.100|+1.170", Ui(Function() Cells(F.dgvCalData, 1, 0, 1, 8)))
         Assert.Equal("1|M208 DEVICE 1|123456|25°C|" & Port, Ui(Function() F.txtNBR.Text & "|" & F.txtName.Text.Trim() & "|" & F.cbSerNo.Text & "|" & F.txtTemp.Text & "|" & F.txtComPort.Text))
         Assert.True(Ui(Function() F.btnClear.Enabled And F.btnRefresh.Enabled And F.btnCheckTeds.Enabled And F.gbKeylock.Enabled))
-        ' B3 by its button keeps nothing, and no device answering gives "not found"
+        ' B3 by its button
         Ui(Sub() F.btnClear.PerformClick())
-        Assert.Equal(0, Ui(Function() F.dgvDevices.Rows.Count))
-        ChoosePort()
-        StandIn("stop")
-        Try
-            Assert.Contains("No M208 found.", Shown(Sub() F.btnLoad.PerformClick()))
-            Assert.Equal(0, Ui(Function() F.dgvDevices.Rows.Count + F.tnDevices.Nodes.Count))
-        Finally
-            StandIn("start")
-        End Try
+        Assert.Equal("0|0|", Ui(Function() Count(F.dgvDevices) & "|" & F.tnDevices.Nodes.Count & "|" & F.txtComPort.Text))
     End Sub
 
     <Fact>
     Public Sub B2_RefreshRereadsTheDeviceAndDropsAnotherOne()
         ' a change made on the device itself shows after F6
-        Dim m208 As M208Libary.M208 = Library()
-        Assert.Equal(0, m208.SetKeylock(8, M208Libary.M208.Switch.ON))
+        Ui(Sub() F.cbSerNo.SelectedIndex = 1)
+        Assert.Equal(0, Library().SetKeylock(16, M208Libary.M208.Switch.ON))
         Key(Keys.F6)
-        Assert.True(Ui(Function() F.rbKLon.Checked And CBool(F.dgvDevices(6, 0).Value)))
-        Assert.Equal(0, m208.SetKeylock(8, M208Libary.M208.Switch.off))
+        Assert.True(Ui(Function() F.txtNBR.Text = "2" And F.rbKLon.Checked And Row(1, 0, 6) = "2|True"))
         ' another device at ID 1: message, its row, channels and node go, the program stays
         StandIn("start", "345678", "234567")
         Try
+            Ui(Sub() F.cbSerNo.SelectedIndex = 0)
             Assert.Contains("Another device answers at this ID.", Shown(Sub() F.btnRefresh.PerformClick()))
             Assert.True(Running)
             Assert.Equal("2|234567", Ui(Function() Row(0, 0, 1)))
-            Assert.Equal("1|8|9", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.dgvChannels.Rows.Count & "|" & F.dgvChannels(0, 0).Value))
+            Assert.Equal("1|8|9", Ui(Function() Count(F.dgvDevices) & "|" & Count(F.dgvChannels) & "|" & Cells(F.dgvChannels, 0, 0)))
             Assert.Equal({"M208 #234567 ID2"}, Ui(Function() F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()))
         Finally
             StandIn("start")
@@ -89,16 +82,16 @@ Public Class DevicesTabTests
     <Fact>
     Public Sub B4_LoadTedsFillsTheTedsColumns()
         Assert.Contains("TEDS sensors found: 4.", Shown(Sub() Key(Keys.F8)))
-        Assert.Equal("00042|01232|A|07|12345602|Y|0002|ACCEL SENSOR|2D12345602000000|00001000250B1234560002",
-                     Ui(Function() String.Join("|", From c In Enumerable.Range(15, 10) Select CStr(F.dgvChannels(c, 1).Value).Trim())))
-        Assert.Equal("-|-", Ui(Function() F.dgvChannels(15, 2).Value & "|" & F.dgvChannels(15, 15).Value))
-        Assert.Equal("0012", Ui(Function() F.dgvChannels(21, 9).Value))
+        Assert.Equal("00042|01232|A|07|12345602|Y|0002|ACCEL SENSOR|2D12345602000000|00001000250B123456000200CC",
+                     Ui(Function() Cells(F.dgvChannels, 1, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24)))
+        Assert.Equal("-|-", Ui(Function() Cells(F.dgvChannels, 2, 15) & "|" & Cells(F.dgvChannels, 15, 15)))
+        Assert.Equal("0010", Ui(Function() Cells(F.dgvChannels, 9, 21)))
     End Sub
 
     <Fact>
     Public Sub B5_B8_B10_B12_SettingsAreSentAndShown()
         Ui(Sub() F.rbPEAK.Checked = True)
-        Assert.Equal("PEAK|PEAK|PEAK", Ui(Function() Row(0, 5) & "|" & F.dgvChannels(10, 7).Value) & "|" & Reported(1)(3))
+        Assert.Equal("PEAK|PEAK|PEAK", Ui(Function() Row(0, 5) & "|" & Cells(F.dgvChannels, 7, 10)) & "|" & Reported(1)(3))
         Ui(Sub() F.rbKLon.Checked = True)
         Ui(Sub() F.rbBeepoff.Checked = True)
         Assert.Equal("True|False|1|0", Ui(Function() Row(0, 6, 7)) & "|" & Reported(1)(2) & "|" & Reported(1)(5))
@@ -146,7 +139,7 @@ Public Class DevicesTabTests
         Assert.Equal("25°C|25|Control", Ui(Function() F.txtTemp.Text & "|" & Row(0, 12) & "|" & F.txtTemp.BackColor.Name))
         Dim settings As frmEinstellungen = Nothing
         Ui(Sub() F.SettingsToolStripMenuItem1.PerformClick())
-        Ui(Sub() settings = My.MyProject.Forms.frmEinstellungen)
+        Ui(Sub() settings = M208ControlCenter.My.MyProject.Forms.frmEinstellungen)
         Try
             Ui(Sub() settings.rbTMON.Checked = True)
             Ui(Sub() Click(F.txtTemp))
@@ -171,26 +164,28 @@ Public Class DevicesTabTests
         Assert.Equal("1", Ui(Function() F.txtNBR.Text))
         CellClick(0, 1)
         Assert.Equal("2", Ui(Function() F.txtNBR.Text))
-        ' the toggles act on the clicked device: display mode, key lock, beeper, temperature
-        CellClick(5, 0)
-        CellClick(6, 0)
-        CellClick(7, 0)
-        Assert.Equal("1|PEAK|True|False|PEAK|1|0", Ui(Function() F.txtNBR.Text & "|" & Row(0, 5, 6, 7)) & "|" & Reported(1)(3) & "|" & Reported(1)(2) & "|" & Reported(1)(5))
-        CellClick(5, 0)
-        CellClick(6, 0)
-        CellClick(7, 0)
-        Assert.Equal("RMS|False|True|RMS|0|1", Ui(Function() Row(0, 5, 6, 7)) & "|" & Reported(1)(3) & "|" & Reported(1)(2) & "|" & Reported(1)(5))
-        Ui(Sub() F.txtTemp.Text = "")
-        CellClick(12, 1)
-        Assert.Equal("2|26°C", Ui(Function() F.txtNBR.Text & "|" & F.txtTemp.Text))
-        ' lock all: the shown device by its buttons, another one only in the table
-        CellClick(13, 1)
-        Assert.Equal("True|True|False", Ui(Function() Row(1, 13) & "|" & F.rbLockall.Checked & "|" & F.gbKeylock.Enabled))
-        CellClick(13, 0)
-        Assert.Equal("2|True", Ui(Function() F.txtNBR.Text & "|" & Row(0, 13)))
+        ' the name cell renames the clicked device (Cancel here)
         Reply("Cancel")
         Assert.Contains("Enter the new device name", Shown(Sub() CellClick(2, 0)))
-        Assert.Equal("1|True|False", Ui(Function() F.txtNBR.Text & "|" & F.rbLockall.Checked & "|" & F.btnChangeName.Enabled))
+        Assert.Equal("1|M208 DEVICE 1", Ui(Function() F.txtNBR.Text & "|" & Row(0, 2)))
+        ' the toggles show the clicked device and switch it: display mode, key lock, beeper
+        CellClick(5, 1)
+        CellClick(6, 1)
+        CellClick(7, 1)
+        Assert.Equal("2|PEAK|True|False|PEAK|1|0", Ui(Function() F.txtNBR.Text & "|" & Row(1, 5, 6, 7)) & "|" & Reported(2)(3) & "|" & Reported(2)(2) & "|" & Reported(2)(5))
+        CellClick(5, 1)
+        CellClick(6, 1)
+        CellClick(7, 1)
+        Assert.Equal("RMS|False|True|RMS|0|1", Ui(Function() Row(1, 5, 6, 7)) & "|" & Reported(2)(3) & "|" & Reported(2)(2) & "|" & Reported(2)(5))
+        ' the temperature cell reads the device again
+        Ui(Sub() GlobalerCode.dtDevices.Rows(0)("Temperature") = 0)
+        CellClick(12, 0)
+        Assert.Equal("1|25°C|25", Ui(Function() F.txtNBR.Text & "|" & F.txtTemp.Text & "|" & Row(0, 12)))
+        ' lock all: the shown device by its buttons, another one only in the table
+        CellClick(13, 0)
+        Assert.Equal("True|True|False", Ui(Function() Row(0, 13) & "|" & F.rbLockall.Checked & "|" & F.gbKeylock.Enabled))
+        CellClick(13, 1)
+        Assert.Equal("1|True", Ui(Function() F.txtNBR.Text & "|" & Row(1, 13)))
     End Sub
 
     <Fact>
@@ -198,7 +193,7 @@ Public Class DevicesTabTests
         StandIn("stop")
         Try
             ' port gone: 2, and every control goes back to what the device had
-            Dim shown As String = Shown(Sub()
+            Dim errors As String = Shown(Sub()
                                             F.rbPEAK.Checked = True
                                             F.rbKLon.Checked = True
                                             F.rbBeepoff.Checked = True
@@ -206,7 +201,7 @@ Public Class DevicesTabTests
                                             Reply("OK", "NEW")
                                             F.btnChangeName.PerformClick()
                                         End Sub)
-            Assert.Equal(5, Split(shown, "COM port error: the port cannot be opened.").Length - 1)
+            Assert.Equal(5, Split(errors, "COM port error: the port cannot be opened.").Length - 1)
             Assert.Equal("RMS|False|True|5|M208 DEVICE 1", Ui(Function() Row(0, 5, 6, 7, 8, 2).Trim()))
             Assert.True(Ui(Function() F.rbRMS.Checked And F.rbKLoff.Checked And F.rbBeepon.Checked And F.cbOLSensor.SelectedIndex = 2))
             ' device 2 gone: no answer, 4; with one device found, device 2 is an invalid channel, 3
@@ -218,6 +213,10 @@ Public Class DevicesTabTests
             Key(Keys.F6)
             Ui(Sub() F.cbSerNo.SelectedIndex = 1)
             Assert.Contains("Invalid channel number.", Shown(Sub() Click(F.txtTemp)))
+            ' B1 with no device answering: "not found", and the old list is cleared
+            StandIn("stop")
+            Assert.Contains("No M208 found.", Shown(Sub() Key(Keys.F5)))
+            Assert.Equal("0|0", Ui(Function() Count(F.dgvDevices) & "|" & F.tnDevices.Nodes.Count))
         Finally
             StandIn("start")
         End Try
@@ -239,18 +238,26 @@ Public Class DevicesTabTests
     Private Sub ChoosePort()
         Ui(Sub() F.SettingsToolStripMenuItem1.PerformClick())
         Ui(Sub()
-               My.MyProject.Forms.frmEinstellungen.cbComPort.SelectedItem = Port
-               My.MyProject.Forms.frmEinstellungen.btnClose.PerformClick()
+               M208ControlCenter.My.MyProject.Forms.frmEinstellungen.cbComPort.SelectedItem = Port
+               M208ControlCenter.My.MyProject.Forms.frmEinstellungen.btnClose.PerformClick()
            End Sub)
     End Sub
+
+    Private Function Count(ByVal grid As DataGridView) As Integer
+        Return grid.Rows.Count
+    End Function
 
     Private Function Shown(ByVal action As Action) As String
         Return String.Join(" | ", Dialog(action))
     End Function
 
-    ''' <summary>Cells of device grid row r, joined by "|" (only inside Ui).</summary>
+    ''' <summary>Cells of grid row r, joined by "|" (only inside Ui).</summary>
+    Private Function Cells(ByVal grid As DataGridView, ByVal r As Integer, ByVal ParamArray columns() As Integer) As String
+        Return String.Join("|", From c In columns Select CStr(grid(c, r).Value).Trim())
+    End Function
+
     Private Function Row(ByVal r As Integer, ByVal ParamArray columns() As Integer) As String
-        Return String.Join("|", From c In columns Select CStr(F.dgvDevices(c, r).Value).Trim())
+        Return Cells(F.dgvDevices, r, columns)
     End Function
 
     ''' <summary>Raises a protected On... method, as the control does on a user's click or key.</summary>

@@ -40,7 +40,8 @@ Public Module Gui
         UiThread.IsBackground = True
         UiThread.Start()
         WaitFor(Function() FindMain() IsNot Nothing, "the main window")
-        WaitFor(Function() CBool(Main.Invoke(Function() Main.Cursor Is Cursors.Default)), "the end of frmMain_Load")
+        ' The cursor is also Default before frmMain_Load begins; the timer is switched on at its end.
+        WaitFor(Function() CBool(Main.Invoke(Function() Main.Cursor Is Cursors.Default AndAlso DirectCast(Main, M208ControlCenter.frmMain).tTempWatcher.Enabled)), "the end of frmMain_Load")
     End Sub
 
     ''' <summary>
