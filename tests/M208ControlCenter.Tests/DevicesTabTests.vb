@@ -36,7 +36,7 @@ Public Class DevicesTabTests
         ' B3 by F7: tables, tree, serial list and port are emptied
         Ui(Sub() F.tvDevices.SelectedNode = F.tnDevices.Nodes(1))
         Key(Keys.F7)
-        Assert.Equal("0|0|0|0|0", Ui(Function() Count(F.dgvDevices) & "|" & Count(F.dgvChannels) & "|" & Count(F.dgvCalData) & "|" & F.tnDevices.Nodes.Count & "|" & F.cbSerNo.Items.Count))
+        Assert.Equal("0|0|0|0|0", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.dgvChannels.Rows.Count & "|" & F.dgvCalData.Rows.Count & "|" & F.tnDevices.Nodes.Count & "|" & F.cbSerNo.Items.Count))
         Assert.False(Ui(Function() F.btnClear.Enabled Or F.btnRefresh.Enabled Or F.btnCheckTeds.Enabled Or F.gbKeylock.Enabled))
         Assert.Equal("", Ui(Function() F.txtComPort.Text & F.txtNBR.Text & F.txtName.Text))
         ' the root node loads while the list is empty: without a port it warns and opens Settings
@@ -47,7 +47,7 @@ Public Class DevicesTabTests
         Assert.Equal({"123456", "234567"}, Ui(Function() F.cbSerNo.Items.Cast(Of String).ToArray()))
         Assert.Equal({"M208 #123456 ID1", "M208 #234567 ID2"}, Ui(Function() F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()))
         Assert.Equal("Channel 09 (CH1)|Channel 16 (CH8)", Ui(Function() F.tnDevices.Nodes(1).Nodes(0).Text & "|" & F.tnDevices.Nodes(1).Nodes(7).Text))
-        Assert.Equal("2|16|6", Ui(Function() Count(F.dgvDevices) & "|" & Count(F.dgvChannels) & "|" & Count(F.dgvCalData)))
+        Assert.Equal("2|16|6", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.dgvChannels.Rows.Count & "|" & F.dgvCalData.Rows.Count))
         Assert.Equal("M208 DEVICE 2|RMS|False|True|5|10|ON|26", Ui(Function() Row(1, 2, 5, 6, 7, 8, 9, 10, 12).Trim()))
         Assert.Equal("9|234567|True|0|0.1000|V|False|5.000|False", Ui(Function() Cells(F.dgvChannels, 8, 0, 1, 3, 7, 8, 11, 12, 13, 14)))
         Assert.Equal("Correction value 20dB|+1.100|+1.170", Ui(Function() Cells(F.dgvCalData, 1, 0, 1, 8)))
@@ -55,7 +55,7 @@ Public Class DevicesTabTests
         Assert.True(Ui(Function() F.btnClear.Enabled And F.btnRefresh.Enabled And F.btnCheckTeds.Enabled And F.gbKeylock.Enabled))
         ' B3 by its button
         Ui(Sub() F.btnClear.PerformClick())
-        Assert.Equal("0|0|", Ui(Function() Count(F.dgvDevices) & "|" & F.tnDevices.Nodes.Count & "|" & F.txtComPort.Text))
+        Assert.Equal("0|0|", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.tnDevices.Nodes.Count & "|" & F.txtComPort.Text))
     End Sub
 
     <Fact>
@@ -72,7 +72,7 @@ Public Class DevicesTabTests
             Assert.Contains("Another device answers at this ID.", Shown(Sub() F.btnRefresh.PerformClick()))
             Assert.True(Running)
             Assert.Equal("2|234567", Ui(Function() Row(0, 0, 1)))
-            Assert.Equal("1|8|9", Ui(Function() Count(F.dgvDevices) & "|" & Count(F.dgvChannels) & "|" & Cells(F.dgvChannels, 0, 0)))
+            Assert.Equal("1|8|9", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.dgvChannels.Rows.Count & "|" & Cells(F.dgvChannels, 0, 0)))
             Assert.Equal({"M208 #234567 ID2"}, Ui(Function() F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()))
         Finally
             StandIn("start")
@@ -216,7 +216,7 @@ Public Class DevicesTabTests
             ' B1 with no device answering: "not found", and the old list is cleared
             StandIn("stop")
             Assert.Contains("No M208 found.", Shown(Sub() Key(Keys.F5)))
-            Assert.Equal("0|0", Ui(Function() Count(F.dgvDevices) & "|" & F.tnDevices.Nodes.Count))
+            Assert.Equal("0|0", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.tnDevices.Nodes.Count))
         Finally
             StandIn("start")
         End Try
@@ -242,10 +242,6 @@ Public Class DevicesTabTests
                M208ControlCenter.My.MyProject.Forms.frmEinstellungen.btnClose.PerformClick()
            End Sub)
     End Sub
-
-    Private Function Count(ByVal grid As DataGridView) As Integer
-        Return grid.Rows.Count
-    End Function
 
     Private Function Shown(ByVal action As Action) As String
         Return String.Join(" | ", Dialog(action))
