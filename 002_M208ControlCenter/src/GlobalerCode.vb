@@ -323,12 +323,12 @@ Module GlobalerCode
                             sw.WriteLine(dtDevices.Rows.Count) 'Daten von Geräten
                             strRow = ""
 
-                            For intDevice = 0 To (frmMain.dgvDevices.Rows.Count - 2)
+                            For intDevice = 0 To (dtDevices.Rows.Count - 1)
                                 For intChannel = 0 To (frmMain.dgvDevices.Columns.Count - 1)
                                     If intChannel = 0 Then
-                                        strRow = CStr(frmMain.dgvDevices.Item(intChannel, intDevice).Value)
+                                        strRow = CStr(dtDevices.Rows(intDevice)(intChannel))
                                     Else
-                                        strRow = Replace(strRow & vbTab & frmMain.dgvDevices.Item(intChannel, intDevice).Value, vbNewLine, "")
+                                        strRow = Replace(strRow & vbTab & dtDevices.Rows(intDevice)(intChannel), vbNewLine, "")
                                     End If
                                 Next
 
@@ -726,7 +726,7 @@ Module GlobalerCode
 #Region "Protection"
 
     Public Function LoadIni() As Boolean
-        Dim fi As New FileInfo("C:\Users\Public\Documents\Belvora Radebeul\M208CC\M208CC.ini")
+        Dim fi As New FileInfo(Path.GetFullPath("C:\Users\Public\Documents\Belvora Radebeul\M208CC\M208CC.ini"))
         Dim dataRow As DataRow
         Dim strLine As String
         Dim sr As StreamReader

@@ -1,0 +1,80 @@
+Imports System.IO
+Imports M208ControlCenter.My.Resources
+Imports M208ControlCenter.Tests.DialogsTests
+
+''' <summary>D1-D8 Settings dialog, E1-E2 temperature monitoring, A2-A4 settings file and tray icon.</summary>
+<Collection("Program")>
+Public Class SettingsTests
+
+    ''' <summary>The stand-in's port (stubs/m208-device.sh, 2 devices: 123456 at 25 °C, 234567 at 26 °C).</summary>
+    Private Shared ReadOnly Port As String = If(Environment.GetEnvironmentVariable("M208_PORT"), "/dev/ttyS_COM1")
+
+    Private Shared Function Settings() As M208ControlCenter.frmEinstellungen
+        Return Forms.frmEinstellungen
+    End Function
+
+    Private Shared Function Nodes() As String()
+        Return F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()
+    End Function
+
+    ''' <summary>A fresh start with the stand-in's port chosen and the devices loaded.</summary>
+    Private Shared Sub StartWithDevices()
+        If File.Exists(IniFile) Then File.Delete(IniFile)
+        Start()
+        Ui(Sub() F.SettingsToolStripMenuItem1.PerformClick())
+        Ui(Sub() Settings.cbComPort.SelectedItem = Port)
+        Ui(Sub() Settings.btnClose.PerformClick())
+        Assert.Equal(New String() {"M208 Control Center" & vbLf & Resources.strEncM208 & " 2."}, Dialog(Sub() F.btnLoad.PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub SettingsAreSavedOnExitAndReadBackOnTheNextStart()
+        StartWithDevices()
+        Try
+            Ui(Sub() Press(Keys.F3))
+            Ui(Sub()
+                   Settings.rbInifile.Checked = True
+                   Settings.rbASOn.Checked = True
+                   Settings.rbRR15.Checked = True
+                   Settings.rbTMON.Checked = True
+               End Sub)
+            Assert.Equal(1500, Ui(Function() F.tDeviceChannelsUpdater.Interval))
+            Assert.True(Ui(Function() F.tTempWatcher.Enabled))
+            Reply("OK", "warm")
+            Assert.Contains(Resources.strInvalidValueError, Dialog(Sub() Click(Settings.txtULTemp)).Last())
+            Reply("OK", "60")
+            Reply("OK", "-20")
+            Reply("Cancel")
+            Dialog(Sub()
+                       Click(Settings.txtULTemp)
+                       Click(Settings.txtLLTemp)
+                       Click(Settings.txtLLTemp)
+                   End Sub)
+            Assert.Equal(New String() {"-10", "50"}, Ui(Function() New String() {Settings.txtLLTemp.Text, Settings.txtULTemp.Text}))
+            Ui(Sub() Settings.btnClose.PerformClick())
+            Ui(Sub() F.cbSerNo.SelectedIndex = 1)
+            Ui(Sub() F.ExitToolStripMenuItem.PerformClick())
+        Finally
+            [Stop]()
+        End Try
+        Dim ini As String = File.ReadAllText(IniFile).Replace(vbCrLf, vbLf)
+        For Each expected As String In {"[Load Devices]" & vbLf & "True", "[Alarmsound]" & vbLf & "Activity=True", "Refresh rate (ms)=1500",
+                                        "ComPort=" & Port & vbLf & "Baudrate=57600",
+                                        "Activity=True" & vbLf & "Lower Limit (°C)=-10" & vbLf & "Upper Limit (°C)=50",
+                                        "[Last Device]" & vbLf & "2" & vbLf, "[Device List]" & vbLf & "2" & vbLf & "1" & vbTab & "123456", vbLf & "2" & vbTab & "234567", "[Channel List]" & vbLf & "1" & vbTab}
+            Assert.Contains(expected, ini)
+        Next
+        Reply("No")
+        Start()
+        Try
+            Assert.Contains(Resources.strIniLoad, Dialogs.Last())
+            Assert.Equal(New String() {"M208 #123456 ID1", "M208 #234567 ID2"}, Ui(Function() Nodes()))
+            Assert.Equal(New String() {Port, "57600", "2"}, Ui(Function() New String() {F.txtComPort.Text, F.txtBaudrate.Text, F.txtNBR.Text}))
+            Ui(Sub() Click(F.txtBaudrate))
+            Assert.Equal(New Object() {True, True, True, True, "-10", "50"},
+                         Ui(Function() New Object() {Settings.rbInifile.Checked, Settings.rbASOn.Checked, Settings.rbRR15.Checked, Settings.rbTMON.Checked, Settings.txtLLTemp.Text, Settings.txtULTemp.Text}))
+        Finally
+            [Stop]()
+        End Try
+    End Sub
+End Class
