@@ -22,6 +22,12 @@ Public Class DialogsTests
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(F, New Object() {New KeyEventArgs(key)})
     End Sub
 
+    ''' <summary>Starts the program on the settings file's template.</summary>
+    Friend Shared Sub FreshStart()
+        If File.Exists(IniFile) Then File.Delete(IniFile)
+        Start()
+    End Sub
+
     <Fact>
     Public Sub HelpAndManualHandShippedFilesToTheSystem()
         ' Mono opens no document (mono-notes.md): Process.Start says "Access denied" for a file that
@@ -29,7 +35,7 @@ Public Class DialogsTests
         Dim exeDir As String = Path.GetDirectoryName(GetType(M208ControlCenter.frmMain).Assembly.Location)
         Assert.True(File.Exists(exeDir & Resources.strManual))
         For Each item As Func(Of ToolStripMenuItem) In New Func(Of ToolStripMenuItem)() {Function() F.HelpToolStripMenuItem, Function() F.M208ManualToolStripMenuItem}
-            Start()
+            FreshStart()
             Try
                 Dim helpFile As String = Ui(Function() F.hpMain.HelpNamespace)
                 Assert.Equal(exeDir & Resources.strHelpProvider, helpFile)
@@ -45,7 +51,7 @@ Public Class DialogsTests
 
     <Fact>
     Public Sub AboutShowsTitleVersionCopyrightLicenceAndOpensVersionAndLicence()
-        Start()
+        FreshStart()
         Try
             Ui(Sub() F.AboutToolStripMenuItem.PerformClick())
             Assert.Equal(New String() {"About M208ControlCenter", "Copyright © Belvora Radebeul", "Version: 1.0.0.0", "Software license: Basic"},
@@ -61,7 +67,7 @@ Public Class DialogsTests
 
     <Fact>
     Public Sub VersionWindowShowsTheVersionHistory()
-        Start()
+        FreshStart()
         Try
             Ui(Sub() F.VersionToolStripMenuItem.PerformClick())
             Assert.Equal("Version history M208 Control Center", Ui(Function() Forms.Versionsanzeige.Text))
@@ -76,7 +82,7 @@ Public Class DialogsTests
     <Fact>
     Public Sub LicenceShowsBasicAndAWrongKeyFileKeepsBasic()
         Dim keyFile As String = Path.Combine(WorkDir, "KEYA_1234567.mlf")
-        Start()
+        FreshStart()
         Try
             Ui(Sub() F.ProductKeyToolStripMenuItem1.PerformClick())
             Ui(Sub() Forms.frmProgrammlizenz.btnClose.PerformClick())

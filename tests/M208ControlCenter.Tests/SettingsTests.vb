@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.IO
 Imports M208ControlCenter.My.Resources
 Imports M208ControlCenter.Tests.DialogsTests
@@ -17,11 +18,24 @@ Public Class SettingsTests
         Return F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()
     End Function
 
+    ''' <summary>Starts or stops a further stand-in (stubs/m208-device.sh) on its own port.</summary>
+    Private Shared Sub StandIn(ByVal port As String, ByVal ParamArray args() As String)
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(dir, "stubs/m208-device.sh"))
+            dir = Path.GetDirectoryName(dir.TrimEnd("/"c))
+        Loop
+        Dim psi As New ProcessStartInfo("bash", "stubs/m208-device.sh " & String.Join(" ", args)) With {.WorkingDirectory = dir, .UseShellExecute = False}
+        psi.EnvironmentVariables("M208_PORT") = port
+        Using p As Process = Process.Start(psi)
+            Assert.True(p.WaitForExit(120000) AndAlso p.ExitCode = 0, "stubs/m208-device.sh " & args(0))
+        End Using
+    End Sub
+
     ''' <summary>A fresh start with the stand-in's port chosen and the devices loaded.</summary>
     Private Shared Sub StartWithDevices()
-        If File.Exists(IniFile) Then File.Delete(IniFile)
-        Start()
+        FreshStart()
         Ui(Sub() F.SettingsToolStripMenuItem1.PerformClick())
+        Assert.Contains(Port, Ui(Function() Settings.cbComPort.Items.Cast(Of String).ToArray()))
         Ui(Sub() Settings.cbComPort.SelectedItem = Port)
         Ui(Sub() Settings.btnClose.PerformClick())
         Assert.Equal(New String() {"M208 Control Center" & vbLf & Resources.strEncM208 & " 2."}, Dialog(Sub() F.btnLoad.PerformClick()))
@@ -75,6 +89,32 @@ Public Class SettingsTests
                          Ui(Function() New Object() {Settings.rbInifile.Checked, Settings.rbASOn.Checked, Settings.rbRR15.Checked, Settings.rbTMON.Checked, Settings.txtLLTemp.Text, Settings.txtULTemp.Text}))
         Finally
             [Stop]()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PortAndBaudRateChangesAskFirstThenReloadOrRefresh()
+        Dim port2 As String = Port & "B"
+        StandIn(port2, "start", "345678")
+        Try
+            StartWithDevices()
+            Try
+                Ui(Sub() Click(F.txtComPort))
+                Reply("Yes")
+                Assert.Equal(New String() {"M208 Control Center" & vbLf & Resources.strComPortChangeWarning, "M208 Control Center" & vbLf & Resources.strEncM208 & " 1."},
+                             Dialog(Sub() Settings.cbComPort.SelectedItem = port2))
+                Assert.Equal(New String() {"M208 #345678 ID1"}, Ui(Function() Nodes()))
+                Reply("Yes")
+                Assert.Equal(New String() {"M208 Control Center" & vbLf & Resources.strBaudrateChangeWarning}, Dialog(Sub() Settings.cbBaudrate.SelectedItem = "19200"))
+                Assert.Equal(New String() {port2, "19200", "19200"}, Ui(Function() New String() {F.txtComPort.Text, F.txtBaudrate.Text, CStr(F.dgvDevices.Item("Baudrate", 0).Value)}))
+                Reply("No")
+                Assert.Single(Dialog(Sub() Settings.cbBaudrate.SelectedItem = "115200"))
+                Assert.Equal(New String() {"19200", "19200"}, Ui(Function() New String() {CStr(Settings.cbBaudrate.SelectedItem), F.txtBaudrate.Text}))
+            Finally
+                [Stop]()
+            End Try
+        Finally
+            StandIn(port2, "stop")
         End Try
     End Sub
 End Class
