@@ -117,4 +117,73 @@ Public Class SettingsTests
             StandIn(port2, "stop")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TemperatureMonitoringColoursLogsAndShowsTheEventsWhichExitSaves()
+        Dim colours As Func(Of String) = Function() Ui(Function() String.Join(",", F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.BackColor.Name)))
+        Dim tips As Func(Of String()) = Function() Ui(Function() F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.ToolTipText).ToArray())
+        Dim log As String
+        StartWithDevices()
+        Try
+            Assert.Equal(New String() {"M208 Control Center" & vbLf & Resources.strNoTempEvents}, Dialog(Sub() F.btnTempEvents.PerformClick()))
+            Ui(Sub() F.tTempWatcher.Interval = 100) ' instead of 15 s
+            Ui(Sub() Press(Keys.F3))
+            Ui(Sub() Settings.rbTMON.Checked = True)
+            Reply("OK", "25")
+            Dialog(Sub() Click(Settings.txtULTemp))
+            ' 123456 at 25 °C is within 3 °C of the upper limit, 234567 at 26 °C above it.
+            WaitFor(Function() colours() = "Yellow,Red", "yellow and red")
+            Assert.Equal(New String() {String.Format(Resources.strTempWarning, 25, Resources.strhighTempWarn, 25), String.Format(Resources.strTempNOK, 26, Resources.strhighTemp, 25)}, tips())
+            Reply("OK", "40")
+            Dialog(Sub() Click(Settings.txtULTemp))
+            WaitFor(Function() colours() = "LimeGreen,LimeGreen", "green")
+            Assert.Equal(String.Format(Resources.strTempOK, 26), tips()(1))
+            ' The devices stop answering (their port is gone): each read error is logged.
+            Ui(Sub() M208ControlCenter.GlobalerCode.M208.SetComPort(Port & "-gone", 57600))
+            WaitFor(Function() M208ControlCenter.GlobalerCode.strTempProtokoll.Contains(vbTab & "2" & vbTab & "234567" & vbTab & "2" & vbTab & "-" & vbTab & "10" & vbTab & "40"), "a logged read error")
+            Ui(Sub() Settings.btnClose.PerformClick())
+            Ui(Sub() F.btnTempEvents.PerformClick())
+            log = Ui(Function() Application.OpenForms.OfType(Of M208ControlCenter.Versionsanzeige).Single(Function(w) w.Text = F.btnTempEvents.Text).txtVersion.Text)
+            Assert.Contains(vbTab & "2" & vbTab & "234567" & vbTab & "0" & vbTab & "26" & vbTab & "10" & vbTab & "25" & vbCrLf, log)
+            Assert.Contains(vbTab & "1" & vbTab & "123456" & vbTab & "2" & vbTab & "-" & vbTab, log)
+            Assert.DoesNotContain(vbTab & "123456" & vbTab & "0" & vbTab, log)
+            Assert.False(Ui(Function() F.btnTempEvents.Enabled))
+        Finally
+            [Stop]()
+        End Try
+        Dim saved As String() = Dialogs.Last().Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
+        Assert.Equal(Resources.strSavedTempLogFile, saved(1))
+        Assert.StartsWith(log, File.ReadAllText(Path.Combine(WorkDir, saved(2).Replace("\", "/"))))
+    End Sub
+
+    <Fact>
+    Public Sub TrayIconClickAsksToBringTheWindowForward()
+        ' Xvfb has no window manager: the program's request (_NET_ACTIVE_WINDOW) is read off the root window.
+        Dim seen As New System.Text.StringBuilder
+        Dim xev As New Process With {.StartInfo = New ProcessStartInfo("xev", "-root -event substructure") With {.UseShellExecute = False, .RedirectStandardOutput = True}}
+        AddHandler xev.OutputDataReceived, Sub(o, e)
+                                               SyncLock seen
+                                                   seen.AppendLine(e.Data)
+                                               End SyncLock
+                                           End Sub
+        Dim text As Func(Of String) = Function()
+                                          SyncLock seen
+                                              Return seen.ToString()
+                                          End SyncLock
+                                      End Function
+        FreshStart()
+        xev.Start()
+        xev.BeginOutputReadLine()
+        Try
+            Threading.Thread.Sleep(500)
+            Ui(Sub() F.AboutToolStripMenuItem.PerformClick())
+            WaitFor(Function() text().Contains("MapNotify"), "About on the screen", 10)
+            Assert.DoesNotContain("_NET_ACTIVE_WINDOW", text())
+            Ui(Sub() Click(F.niMain))
+            WaitFor(Function() text().Contains("_NET_ACTIVE_WINDOW"), "the request to bring the window forward", 10)
+        Finally
+            xev.Kill()
+            [Stop]()
+        End Try
+    End Sub
 End Class
