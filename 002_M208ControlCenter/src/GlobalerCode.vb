@@ -294,7 +294,7 @@ Module GlobalerCode
 
                 Select Case True
                     'Hinzufügen von Daten
-                    Case strLine.Contains(";") : sw.WriteLine(strLine)
+                    Case strLine.StartsWith(";") : sw.WriteLine(strLine)
                     Case strLine = "" : sw.WriteLine(strLine)
                     Case strLine.Contains("[Programm Version]") : sw.WriteLine(strLine) : _
                         sw.WriteLine(strProgrammversion)

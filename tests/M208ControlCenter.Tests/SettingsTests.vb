@@ -6,9 +6,15 @@ Imports M208ControlCenter.Tests.DialogsTests
 ''' <summary>D1-D8 Settings dialog, E1-E2 temperature monitoring, A2-A4 settings file and tray icon.</summary>
 <Collection("Program")>
 Public Class SettingsTests
+    Implements IDisposable
 
     ''' <summary>The stand-in's port (stubs/m208-device.sh, 2 devices: 123456 at 25 °C, 234567 at 26 °C).</summary>
     Private Shared ReadOnly Port As String = If(Environment.GetEnvironmentVariable("M208_PORT"), "/dev/ttyS_COM1")
+
+    ''' <summary>The next test, of any class, starts on the settings template again.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If File.Exists(IniFile) Then File.Delete(IniFile)
+    End Sub
 
     Private Shared Function Settings() As M208ControlCenter.frmEinstellungen
         Return Forms.frmEinstellungen
@@ -90,6 +96,8 @@ Public Class SettingsTests
         Finally
             [Stop]()
         End Try
+        ' Saved again, the channel list is there once.
+        Assert.Equal(2, File.ReadAllText(IniFile).Split(New String() {vbLf & "16" & vbTab & "234567" & vbTab}, StringSplitOptions.None).Length)
     End Sub
 
     <Fact>
