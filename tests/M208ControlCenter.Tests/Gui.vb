@@ -40,7 +40,8 @@ Public Module Gui
         UiThread.IsBackground = True
         UiThread.Start()
         WaitFor(Function() FindMain() IsNot Nothing, "the main window")
-        WaitFor(Function() CBool(Main.Invoke(Function() Main.Visible AndAlso Main.Cursor Is Cursors.Default)), "the end of frmMain_Load")
+        ' Under Mono, Invoke runs on the calling thread until frmMain_Load has returned (InvokeRequired is False).
+        WaitFor(Function() Main.InvokeRequired AndAlso CBool(Main.Invoke(Function() Main.Visible AndAlso Main.Cursor Is Cursors.Default)), "the end of frmMain_Load")
     End Sub
 
     ''' <summary>
