@@ -23,7 +23,6 @@ Partial Class frmMain
         Me.dgvChannels.Location = New System.Drawing.Point(0, 0)
         Me.dgvChannels.Name = "dgvChannels"
         Me.dgvChannels.ReadOnly = True
-        Me.dgvChannels.AllowUserToAddRows = False
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle6.BackColor = System.Drawing.SystemColors.Control
         DataGridViewCellStyle6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
