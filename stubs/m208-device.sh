@@ -46,10 +46,14 @@ start() {
     stop
     mkdir -p "$RUN"
     preload > /dev/null
-    dotnet build "$STUBS/M208Device/M208Device.vbproj" -nologo -v q -clp:ErrorsOnly > "$RUN/build.log" 2>&1 \
-        || { cat "$RUN/build.log" >&2; exit 1; }
+    local exe="$STUBS/M208Device/bin/Debug/net48/M208Device.exe"
+    # Every restart of the stand-in would otherwise rebuild it: build only when the sources are newer.
+    if [ ! -f "$exe" ] || [ -n "$(find "$STUBS/M208Device" -maxdepth 1 -newer "$exe" -name 'M208Device.*')" ]; then
+        dotnet build "$STUBS/M208Device/M208Device.vbproj" -nologo -v q -clp:ErrorsOnly > "$RUN/build.log" 2>&1 \
+            || { cat "$RUN/build.log" >&2; exit 1; }
+    fi
     # Run a copy, so that a later build of the solution never rewrites the running program.
-    cp "$STUBS/M208Device/bin/Debug/net48/M208Device.exe" "$RUN/"
+    cp "$exe" "$RUN/"
     socat PTY,link="$M208_PORT",raw,echo=0 PTY,link="$RUN/device-port",raw,echo=0 > "$RUN/socat.log" 2>&1 &
     echo $! > "$RUN/socat.pid"
     for _ in $(seq 50); do [ -e "$M208_PORT" ] && [ -e "$RUN/device-port" ] && break; sleep 0.1; done
