@@ -552,8 +552,10 @@ Partial Public Class frmMain
                 MessageBox.Show(My.Resources.strOtherDevice, "M208 Control Center", _
                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
-                ' Geräte-TreeNode löschen
-                tnDevices.Nodes("M208 #" & dtDevices.Select("DeviceID = " & Device)(0)("Serialnumber") & " ID" & CStr(byDevice)).Remove()
+                ' Geräte-TreeNode löschen; its serial also leaves the serial number list
+                strSerial = dtDevices.Select("DeviceID = " & Device)(0)("Serialnumber")
+                tnDevices.Nodes("M208 #" & strSerial & " ID" & CStr(byDevice)).Remove()
+                cbSerNo.Items.Remove(strSerial)
 
                 'Datensätze zurücksetzen
 
@@ -579,6 +581,12 @@ Partial Public Class frmMain
                         Exit For
                     End If
                 Next i
+                ' The panel moves to the first device still listed; with none left, all is cleared.
+                If dtDevices.Rows.Count = 0 Then
+                    btnClear.PerformClick()
+                Else
+                    ShowDevice(dtDevices.Rows(0)("DeviceID"), True)
+                End If
                 Return 1
 
             End If

@@ -253,7 +253,7 @@ Public Class M208
             End If
 
 
-            If ChannelParameters.Length < 11 Then
+            If ChannelParameters.Length < 12 Then
                 ' ReDim (11) creates indices 0 to 11. Because the parameter is ByRef, the caller
                 ' receives the new array.
                 ReDim ChannelParameters(11)
@@ -440,7 +440,7 @@ Endsub:
 
 
             ' ReDim (8) gives indices 0 to 8, and the caller receives the new array through ByRef.
-            If DeviceParameters.Length < 8 Then ReDim DeviceParameters(8)
+            If DeviceParameters.Length < 9 Then ReDim DeviceParameters(8)
 
             ' The name field is 20 characters, the same limit SetDeviceName enforces. The answer
             ' must reach character 37 for the temperature slice below; otherwise the call returns
@@ -696,25 +696,25 @@ Endsub:
 
                         Thread.Sleep(intReadtimeout)
                         ' There is no BUSY check inside the loop. The raw text is returned as
-                        ' received and classified below.
+                        ' received and classified here; without an answer conTOE stays.
                         Parameters = Serialport.ReadExisting.ToString
+
+                        ' TEDS ERROR must be tested before ERROR, because any answer that contains the
+                        ' first also contains the second.
+                        Select Case True
+                            Case Parameters.Contains("TEDS ERROR")
+                                intCodeState = conTErr ' TEDS error
+                            Case Parameters.Contains("ERROR")
+                                intCodeState = conError
+                            Case Parameters.Contains("BUSY")
+                                intCodeState = conBusy
+                            Case Else
+                                intCodeState = conOK ' no error
+                        End Select
                         Exit While
                     End If
                     tsDauer = Now - dtStarttime
                 End While
-
-                ' TEDS ERROR must be tested before ERROR, because any answer that contains the
-                ' first also contains the second.
-                Select Case True
-                    Case Parameters.Contains("TEDS ERROR")
-                        intCodeState = conTErr ' TEDS error
-                    Case Parameters.Contains("ERROR")
-                        intCodeState = conError
-                    Case Parameters.Contains("BUSY")
-                        intCodeState = conBusy
-                    Case Else
-                        intCodeState = conOK ' no error
-                End Select
                 intState = intCodeState
             End Using
 
@@ -803,7 +803,7 @@ Endsub:
                     intState = intCodeState
                 Case Else
                     'Answer is valid
-                    If TedsParameters.Length < 7 Then ReDim TedsParameters(7)
+                    If TedsParameters.Length < 8 Then ReDim TedsParameters(7)
 
                     ' A valid answer uses fixed positions up to character 48. A shorter answer
                     ' makes Substring raise, and the call returns conComErr. A shorter caller
@@ -2268,16 +2268,16 @@ Endsub:
             Return conInvCH
         End If
 
-        If Sensor >= 3 Or Sensor <= 10 Then
+        If Sensor >= 3 And Sensor <= 10 Or Sensor = 0 Then
             ' A limit of 10 is sent as code 0, the device's code for the tenfold limit. The caller
-            ' sees 0 afterwards through ByRef.
+            ' sees 0 afterwards through ByRef. A caller may also pass that code 0 directly.
             If Sensor = 10 Then Sensor = 0
         Else
             ' reset
             Sensor = 3
         End If
 
-        If Output >= 3 Or Output <= 10 Then
+        If Output >= 3 And Output <= 10 Or Output = 0 Then
             If Output = 10 Then Output = 0
         Else
             ' reset

@@ -74,6 +74,14 @@ Public Class DevicesTabTests
             Assert.Equal("2|234567", Ui(Function() Row(0, 0, 1)))
             Assert.Equal("1|8|9", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.dgvChannels.Rows.Count & "|" & Cells(F.dgvChannels, 0, 0)))
             Assert.Equal({"M208 #234567 ID2"}, Ui(Function() F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray()))
+            ' its serial leaves the list and the panel shows the remaining device, which refreshes
+            Assert.Equal("234567|2", Ui(Function() String.Join(",", F.cbSerNo.Items.Cast(Of String)) & "|" & F.txtNBR.Text))
+            Assert.Equal("", Shown(Sub() F.btnRefresh.PerformClick()))
+            ' with no device left, all is cleared
+            StandIn("start", "345678", "456789")
+            Assert.Contains("Another device answers at this ID.", Shown(Sub() F.btnRefresh.PerformClick()))
+            Assert.Equal("0|0|0|", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.tnDevices.Nodes.Count & "|" & F.cbSerNo.Items.Count & "|" & F.txtNBR.Text))
+            Assert.True(Running)
         Finally
             StandIn("start")
         End Try

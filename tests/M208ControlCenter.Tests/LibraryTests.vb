@@ -99,13 +99,14 @@ Public Class LibraryTests
             Ok(Dev.SetKeylock(8, M208.Switch.ON))
             Ok(Dev.SetBeeper(8, M208.Switch.off))
             Ok(Dev.ShowChannel(3))
-            Dim sensor As Byte = 7, output As Byte = 10
+            ' a sensor limit outside 3-10 is reset to 3; an output limit of 10 is sent as 0
+            Dim sensor As Byte = 1, output As Byte = 10
             Ok(Dev.SetOverloadLimits(8, sensor, output))
-            Assert.Equal(0, CInt(output))
+            Assert.Equal("3|0", sensor & "|" & output)
             Dim name As String = "rig-1b"
             Ok(Dev.SetDeviceName(8, name))
             Assert.Equal("RIG 1B", name)
-            Assert.Equal({"RIG 1B              ", "19200", "1", "PEAK", "3", "0", "7", "10", "25"}, Device(8))
+            Assert.Equal({"RIG 1B              ", "19200", "1", "PEAK", "3", "0", "3", "10", "25"}, Device(8))
             Assert.Equal("3", Device(3)(4))
             Ok(Dev.SetDisplayRotating(8))
             Assert.Equal("ON", Device(8)(4))
@@ -118,6 +119,18 @@ Public Class LibraryTests
             Ok(Dev.SetDeviceName(8, "M208 DEVICE 1"))
         End Try
         Assert.Equal("M208 DEVICE 1       ", Device(8)(0))
+    End Sub
+
+    <Fact>
+    Public Sub CallerArraysOfTheReturnedLengthAreFilled()
+        Dim c(10) As String, d(7) As String, t(6) As String, teds(-1) As String
+        Ok(Dev.GetChannelParams(3, c))
+        Ok(Dev.GetDeviceParams(8, d))
+        Ok(Dev.GetTEDS(1, t))
+        Ok(Dev.GetTEDS(1, teds))
+        Assert.Equal(Channel(3), c)
+        Assert.Equal(Device(8), d)
+        Assert.Equal(teds, t)
     End Sub
 
     <Fact>
@@ -192,13 +205,14 @@ Public Class LibraryTests
         Assert.Equal(5, CInt(Dev.SetSensitivity(3, 0.05F)))
         Assert.Equal(5, CInt(Dev.SetAlarmThreshold(3, 10000.0F)))
         Assert.Equal(5, CInt(Dev.WriteTedsEEPROM(1, "0123")))
-        ' 1: a value the device answers with ERROR (sensor overload limit 1)
-        Assert.Equal(1, CInt(Dev.SetOverloadLimits(8, 1, 10)))
-        Assert.Equal("5", Device(8)(6))
+        ' 1: a value the device answers with ERROR (gain code 7)
+        Assert.Equal(1, CInt(Dev.SetGain(3, CType(7, M208.Gain))))
+        Assert.Equal("0", Channel(3)(0))
         ' 4: no device behind channel 17
         Dev.byMaxChannel = 24
         Assert.Equal(4, CInt(Dev.GetChannelParams(17, x)))
         Assert.Equal(4, CInt(Dev.GetSerialNumber(17, serial)))
+        Assert.Equal(4, CInt(Dev.GetTEDSraw(17, serial)))
         ' 2: a port that can't be opened
         Ok(Dev.SetComPort("/dev/ttyS_COM_missing", 57600))
         Assert.Equal(2, CInt(Dev.GetChannelParams(1, x)))
