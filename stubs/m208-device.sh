@@ -63,13 +63,13 @@ start() {
     echo $! > "$RUN/holder.pid"
     mono "$RUN/M208Device.exe" "$RUN/device-port" "${serials[@]}" > "$RUN/device.log" 2>&1 &
     echo $! > "$RUN/device.pid"
-    # Ready when the first device answers its serial number on the program's side.
+    # Ready when the first device answers its serial number (or BUSY) on the program's side.
     local answer=""
     exec 3<> "$M208_PORT"
     printf '#08N\r' >&3
     IFS= read -r -t 20 answer <&3 || true
     exec 3>&-
-    if ! [[ "$answer" =~ ^[0-9]+$'\r'$ ]]; then
+    if ! [[ "$answer" =~ ^([0-9]+|BUSY)$'\r'$ ]]; then
         echo "the M208 stand-in did not answer (got '$answer')" >&2
         cat "$RUN/device.log" >&2
         stop

@@ -37,7 +37,7 @@ Public Class SaturationBar
 
         objBitmapCanvas = New Bitmap(Me.Width, Me.Height)
         objCanvasBuffer = Graphics.FromImage(objBitmapCanvas)
-        objCanvasBuffer.Clear(Color.FromName("Windows"))
+        objCanvasBuffer.Clear(Color.FromName("Window"))
 
         ' The setter clamps the value to 0..100, so one branch always matches: 0–5 yellow, 6–90
         ' green, 91–100 red.
@@ -60,7 +60,10 @@ Public Class SaturationBar
                 objCanvasBuffer.FillRectangle(Brushes.Red, rectRec)
                 objCanvasBuffer.DrawLine(Pens.Black, intFarbeBackGround, 0, intFarbeBackGround, Me.Height)
         End Select
+        ' The bitmap of the previous paint is released once the new one is shown.
+        Dim objOldImage As Image = Me.BackgroundImage
         Me.BackgroundImage = objBitmapCanvas
+        If objOldImage IsNot Nothing Then objOldImage.Dispose()
 
         objCanvasBuffer.Dispose()
         objCanvasBuffer = Nothing

@@ -176,7 +176,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.ssFormMain)
         Me.Controls.Add(Me.msFormMain)
         Me.hpMain.SetHelpKeyword(Me, "Übersicht")
-        Me.hpMain.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.Topic)
+        Me.hpMain.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.KeywordIndex)
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.MaximumSize = New System.Drawing.Size(800, 600)

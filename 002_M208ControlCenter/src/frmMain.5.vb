@@ -21,9 +21,9 @@ Partial Public Class frmMain
     ''' <returns>Errorcode</returns>
     Private Function SearchDevices(ByVal Comport As String, ByVal Baudrate As Integer) As Byte
 
-        ' Returns 0 when every device was read, 1 when no device answered (the message is already
-        ' shown), or the non-zero code from GetSerialNumber, which the caller passes to
-        ' ShowFehler.
+        ' Returns 0 when every device was read, 1 when no device answered or reading failed (the
+        ' message is already shown), or the non-zero code from GetSerialNumber, which the caller
+        ' passes to ShowFehler.
         Dim shNrChannels As Short
         Dim byerror As Byte
         Dim strCalData As String
@@ -70,9 +70,6 @@ Partial Public Class frmMain
             ' Each device has eight channels, so 24 channels give 3 devices.
             intNrDevices = CInt(shNrChannels / 8)
 
-            ' Flag, falls M208 Sensoren bereits in Datenbank abgelegt sind.
-            bFound = False
-
             ' Einstellungen für die Statusleiste
             tspbAction.Maximum = shNrChannels
 
@@ -87,6 +84,9 @@ Partial Public Class frmMain
             ' and CByte throws OverflowException above 255, so at most 31 devices can be addressed
             ' this way.
             For i = 1 To intNrDevices
+                ' Flag, falls M208 Sensoren bereits in Datenbank abgelegt sind.
+                bFound = False
+
                 ' Gerät Eigenschaften auslesen
                 byerror = M208.GetSerialNumber(CByte(i * 8), strSerial)
                 ' Any non-zero code stops the whole search at once. Rows already added for earlier
@@ -378,9 +378,10 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             ' Any exception from port access, conversion or indexing ends up here and closes the
-            ' main form.
+            ' main form. The message is shown, so 1 is returned.
             MessageBox.Show(My.Resources.strGlobalError & vbNewLine & ex.Message, "M208 Control Center", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
+            Return 1
 
         End Try
 
@@ -397,7 +398,8 @@ Partial Public Class frmMain
     Public Function RefreshDevice(ByVal Device As Byte, ByVal ComPort As String, ByVal Baudrate As Integer) As Byte
 
         ' Reads the device with this ID again. Returns 0 when its serial is still in the table and
-        ' 1 when a different device now answers at this ID, in which case its rows are removed.
+        ' 1 when a different device now answers at this ID, in which case its rows are removed, or
+        ' when its serial or its data cannot be read.
         Dim shNrChannels As Short
 
         Try
@@ -443,7 +445,7 @@ Partial Public Class frmMain
                 If dlgResult = Windows.Forms.DialogResult.Retry Then
                     btnRefresh.PerformClick()
                 End If
-                Exit Function
+                Return 1
             End If
 
             ' Suche alle Boards nach der Seriennummer
@@ -594,7 +596,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             MessageBox.Show(My.Resources.strGlobalError & vbNewLine & ex.Message, "M208 Control Center", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Close()
-
+            Return 1
 
         End Try
 

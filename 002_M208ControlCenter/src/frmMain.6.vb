@@ -467,9 +467,14 @@ Partial Public Class frmMain
                 End If
 
                 ' Only a one-element array is passed in, yet entry 4 is read below, so
-                ' GetDeviceParams must hand back at least five entries.
+                ' GetDeviceParams must hand back at least five entries; when it fails, the error is
+                ' shown instead.
                 Dim strDeviceSettings(0) As String
-                M208.GetDeviceParams(byNBR, strDeviceSettings)
+                byReturn = M208.GetDeviceParams(byNBR, strDeviceSettings)
+                If byReturn <> 0 Then
+                    ShowFehler(byReturn)
+                    Exit Sub
+                End If
 
                 'Angezeigten Kanal in der Datatable setzen
                 Dim drDevice As DataRow

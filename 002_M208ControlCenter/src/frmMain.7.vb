@@ -23,8 +23,7 @@ Partial Public Class frmMain
             dt = Now
 
             ' A nonzero status is logged with "-" in the temperature column. The tree node,
-            ' txtTemp and the Temperature cell keep their previous values, and the log-size check
-            ' below is skipped for this device.
+            ' txtTemp and the Temperature cell keep their previous values.
             If bytStatus <> 0 Then
                 ' Tab-separated columns in the same order as the header written on rotation: date,
                 ' time, device, serial number, error, internal, minimum and maximum temperature.
@@ -102,15 +101,15 @@ Partial Public Class frmMain
                 End If
 
                 rowDevice("Temperature") = iTemp
-                ' Rotation happens at 1024*1024*1024 = 1,073,741,824 characters. The old text ends
-                ' with "EOF" and is saved. The new log starts with the saved file name and a fresh
-                ' header row.
-                If strTempProtokoll.Length >= Int(1024 * 1024 * 1024) Then
-                    strTempProtokoll &= "EOF"
-                    strFilename = SaveTempLogFile()
-                    strTempProtokoll = "Former Events saved under: " & strFilename & vbCrLf
-                    strTempProtokoll &= "Date" & vbTab & "Time" & vbTab & "Device" & vbTab & "Serial Number" & vbTab & "Error" & vbTab & "T int. [°C]" & vbTab & "T min. [°C]" & vbTab & "T max. [°C]" & vbCrLf
-                End If
+            End If
+            ' Rotation happens at 1024*1024 = 1,048,576 characters, for read errors as well. The
+            ' old text ends with "EOF" and is saved. The new log starts with the saved file name
+            ' and a fresh header row.
+            If strTempProtokoll.Length >= Int(1024 * 1024) Then
+                strTempProtokoll &= "EOF"
+                strFilename = SaveTempLogFile()
+                strTempProtokoll = "Former Events saved under: " & strFilename & vbCrLf
+                strTempProtokoll &= "Date" & vbTab & "Time" & vbTab & "Device" & vbTab & "Serial Number" & vbTab & "Error" & vbTab & "T int. [°C]" & vbTab & "T min. [°C]" & vbTab & "T max. [°C]" & vbCrLf
             End If
         Next
     End Sub

@@ -226,6 +226,8 @@ Partial Public Class frmMain
             ' The first device error aborts the refresh. Rows already updated keep their new
             ' values.
             If byError Then
+                tspbAction.Value = 0
+                Cursor = Cursors.Default
                 ShowFehler(byError)
                 Exit Sub
             End If
@@ -388,12 +390,12 @@ Partial Public Class frmMain
                 If writetext Then
 
                     ' With the limit enabled, an overload sounds the alarm and turns the text red
-                    ' without a numeric check. An OFF reply skips the check.
+                    ' without a numeric check. An OFF or IEPE SHORT reply skips the check.
                     If itag.Contains("OVERLOAD") Then
                         If bAlarmsound Then My.Computer.Audio.Play(path + My.Resources.strSirene) ' alarmsound
                         textbox.ForeColor = Color.Red ' Rot
                         Exit Sub
-                    ElseIf itag.Contains("OFF") Then
+                    ElseIf itag.Contains("OFF") Or itag.Contains("IEPE SHORT") Then
                         Exit Sub
 
                     End If

@@ -333,12 +333,12 @@ Partial Public Class frmMain
 
             bych = CType(rowChannel.Item(0), Byte)
             bystatus = M208.GetTEDSraw(bych, TEDSsensorRAW)
+            If bystatus = 0 Then bystatus = M208.GetTEDS(bych, TEDSsensor)
 
             If bystatus = 0 Then
 
                 Dim ChannelParams() As String = New String() {}
 
-                bystatus = M208.GetTEDS(bych, TEDSsensor)
                 rowChannel.Item(15) = TEDSsensor(0)
                 rowChannel.Item(16) = TEDSsensor(1)
                 rowChannel.Item(17) = TEDSsensor(2)
@@ -366,8 +366,8 @@ Partial Public Class frmMain
                 byTEDScount = CType(byTEDScount + 1, Byte)
 
             Else
-                ' Status 6 is passed over silently. Any other failure is shown, and the loop moves
-                ' on to the next channel.
+                ' Status 6 from either TEDS read is passed over silently. Any other failure is
+                ' shown, and the loop moves on to the next channel.
                 If bystatus <> 6 Then
                     ShowFehler(bystatus)
                 End If

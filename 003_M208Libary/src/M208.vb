@@ -629,7 +629,7 @@ Endsub:
                 ' Only whole numbers from 1 to 999999 count as a serial number. Zero, larger
                 ' values and non-numeric text all report conTOE; for non-numeric text CInt raises
                 ' and the inner Catch handles it. GetNrOfChannels reads this conTOE as "channel
-                ' absent".
+                ' absent". A BUSY answer leaves an empty text and reports conBusy.
                 Try
 
 
@@ -646,7 +646,7 @@ Endsub:
                     End If
 
                 Catch e As Exception
-                    intState = conTOE
+                    intState = If(intCodestate = conBusy, conBusy, conTOE)
                 End Try
             End Using
 
@@ -900,7 +900,7 @@ Endsub:
     '                   conTOE      < byte = 4 >        Channel does not exist
     Public Function GetNrOfChannels(ByRef Channels As Byte) As Byte
         ' The limit is raised to 64 first so that the probes below pass the channel check in
-        ' GetSerialNumber. It is set again from the result at the end.
+        ' GetSerialNumber. It is set again from the result, 0 when the count fails.
         byMaxChannel = 64
 
         ' intReturnvalue holds a status code inside the loop and a channel number after it.
@@ -916,9 +916,11 @@ Endsub:
             Select Case intReturnvalue
                 Case 1
                     Channels = 0
+                    byMaxChannel = 0
                     Return conError
                 Case 2
                     Channels = 0
+                    byMaxChannel = 0
                     Return conComErr
                 ' conTOE also covers a channel that has no sensor or whose serial number fails the
                 ' plausibility test. A missing block and an unequipped first channel of a block
@@ -928,6 +930,7 @@ Endsub:
                     Exit Do
                 Case 7
                     Channels = 0
+                    byMaxChannel = 0
                     Return conBusy
             End Select
             intChannels += 8
@@ -1098,27 +1101,27 @@ Endsub:
                 ' Format follows the current culture, so a decimal comma is turned into the point
                 ' the device expects.
                 strSensitivity = Replace(Format(Sensitivity, "0.0000"), ",", ".")
-                ' The caller's value is rebuilt from the transmitted text, with the point turned
-                ' back into a comma before conversion.
-                Sensitivity = CSng(Replace(strSensitivity, ".", ","))
+                ' The caller's value is rebuilt from the transmitted text. Val reads the point as
+                ' the decimal sign in every culture.
+                Sensitivity = CSng(Val(strSensitivity))
 
             Case Is <= 12
                 strSensitivity = Replace(Format(Sensitivity, "00.000"), ",", ".")
-                Sensitivity = CSng(Replace(strSensitivity, ".", ","))
+                Sensitivity = CSng(Val(strSensitivity))
 
             Case Is <= 120
                 strSensitivity = Replace(Format(Sensitivity, "000.00"), ",", ".")
-                Sensitivity = CSng(Replace(strSensitivity, ".", ","))
+                Sensitivity = CSng(Val(strSensitivity))
 
             Case Is <= 1200
                 strSensitivity = Replace(Format(Sensitivity, "0000.0"), ",", ".")
-                Sensitivity = CSng(Replace(strSensitivity, ".", ","))
+                Sensitivity = CSng(Val(strSensitivity))
 
             Case Is <= 12000
                 ' The trailing point keeps the integer band at six characters like the other
                 ' bands.
                 strSensitivity = Replace(Format(Sensitivity, "00000"), ",", ".") + "."
-                Sensitivity = CSng(Replace(strSensitivity, ".", ","))
+                Sensitivity = CSng(Val(strSensitivity))
 
             Case Else
                 Return conInvV
@@ -1171,9 +1174,8 @@ Endsub:
             Dim strChannel(-1) As String
             ' The read-back runs only after End Using, because GetChannelParams opens the same
             ' port itself. The array starts empty so that GetChannelParams allocates it. The
-            ' sensitivity the device stored then replaces the caller's value.
-            GetChannelParams(Channel, strChannel)
-            Sensitivity = CSng(Replace(strChannel(1), ".", ","))
+            ' sensitivity the device stored then replaces the caller's value, when it can be read.
+            If GetChannelParams(Channel, strChannel) = conOK Then Sensitivity = CSng(Val(strChannel(1)))
             intReturnvalue = intCodeState
 
         Catch ex As Exception
@@ -2105,9 +2107,8 @@ Endsub:
             ' Execute channelparameters to get set threshold
             Dim strChannel(-1) As String
             ' This runs after the port has been closed, because GetChannelParams opens it again.
-            ' The threshold the device stored replaces the caller's value.
-            GetChannelParams(channel, strChannel)
-            Threshold = CSng(Replace(strChannel(8), ".", ","))
+            ' The threshold the device stored replaces the caller's value, when it can be read.
+            If GetChannelParams(channel, strChannel) = conOK Then Threshold = CSng(Val(strChannel(8)))
 
 
             intReturnValue = intCodeState

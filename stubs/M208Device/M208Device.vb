@@ -44,6 +44,11 @@ Module M208Device
     ReadOnly Devices As New List(Of Device)
     ReadOnly Channels As New List(Of Channel)
 
+    ' Faults a test can set at start: $M208_BUSY lists the command letters answered with BUSY (a
+    ' device busy with them), $M208_SHORTED the channels whose IEPE sensor line is shorted.
+    ReadOnly Busy As String = If(Environment.GetEnvironmentVariable("M208_BUSY"), "")
+    ReadOnly Shorted() As String = Split(If(Environment.GetEnvironmentVariable("M208_SHORTED"), ""), " ")
+
     Function Main(ByVal args() As String) As Integer
         If args.Length < 1 Then
             Console.Error.WriteLine("usage: M208Device.exe PORT [SERIAL ...]")
@@ -103,6 +108,7 @@ Module M208Device
         Dim k As Integer = n - 8 * (d - 1)
         Dim ch As Channel = Channels(n - 1)
         Dim unit As Integer = AscW(ch.Unit) - 48
+        If Busy.Contains(letter) Then Return "BUSY"
 
         Select Case letter
             ' Device-level answers (sent to 8d, but any channel of the device gets its device's values)
@@ -121,6 +127,7 @@ Module M208Device
                        ch.LowpassCode & ch.HighpassCode
             Case "V"c
                 If ch.Measurement = "0"c Then Return "OFF"
+                If ch.Iepe = "1"c AndAlso Shorted.Contains(CStr(n)) Then Return "IEPE SHORT"
                 ' Value 0.125 * channel number * 10^gain, bar 10 * local channel + 20 * gain (at most 99).
                 Dim gain As Integer = AscW(ch.Gain) - 48
                 Dim value As Double = 0.125 * n * 10 ^ gain

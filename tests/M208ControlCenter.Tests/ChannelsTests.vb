@@ -286,6 +286,15 @@ Public Class ChannelsTests
         Revisit()
         Tick(3)
         Assert.Equal(Color.LimeGreen, Ui(Function() F.txtVCh3.ForeColor))
+        ' a shorted IEPE sensor line stays red while the alarm is on
+        StandInWith("M208_SHORTED", "11")
+        Try
+            P.Device.SetIEPE(11, M208.Switch.ON)
+            Tick(3)
+            Assert.Equal("! IEPE SHORT !|Red", Ui(Function() F.txtVCh3.Text & "|" & F.txtVCh3.ForeColor.Name))
+        Finally
+            Standin("start")
+        End Try
     End Sub
 
     <Fact>

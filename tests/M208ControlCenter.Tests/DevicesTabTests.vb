@@ -53,6 +53,16 @@ Public Class DevicesTabTests
         Assert.Equal("Correction value 20dB|+1.100|+1.170", Ui(Function() Cells(F.dgvCalData, 1, 0, 1, 8)))
         Assert.Equal("1|M208 DEVICE 1|123456|25°C|" & Port, Ui(Function() F.txtNBR.Text & "|" & F.txtName.Text.Trim() & "|" & F.cbSerNo.Text & "|" & F.txtTemp.Text & "|" & F.txtComPort.Text))
         Assert.True(Ui(Function() F.btnClear.Enabled And F.btnRefresh.Enabled And F.btnCheckTeds.Enabled And F.gbKeylock.Enabled))
+        ' a search while device 1 is still listed reads it again and adds the new device after it
+        StandIn("start", "123456")
+        Try
+            Assert.Contains("M208 devices found: 1.", Shown(Sub() Key(Keys.F5)))
+        Finally
+            StandIn("start")
+        End Try
+        Dim search As MethodInfo = GetType(frmMain).GetMethod("SearchDevices", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Assert.Contains("M208 devices found: 2.", Shown(Sub() search.Invoke(F, New Object() {Port, GlobalerCode.intBaudrate})))
+        Assert.Equal("2|16|2", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.dgvChannels.Rows.Count & "|" & F.tnDevices.Nodes.Count))
         ' B3 by its button
         Ui(Sub() F.btnClear.PerformClick())
         Assert.Equal("0|0|", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.tnDevices.Nodes.Count & "|" & F.txtComPort.Text))
@@ -198,8 +208,13 @@ Public Class DevicesTabTests
 
     <Fact>
     Public Sub B14_DeviceErrorsShowTheirMessageAndRollBack()
-        StandIn("stop")
+        ' busy when the settings are read back after the shown channel changed: 7, the window stays
+        StandInWith("M208_BUSY", "Y")
         Try
+            Assert.Contains("The M208 is busy. Please try again.", Shown(Sub() F.cbChNbr.SelectedIndex = 2))
+            Assert.True(Running)
+            Ui(Sub() F.cbChNbr.SelectedIndex = 0)
+            StandIn("stop")
             ' port gone: 2, and every control goes back to what the device had
             Dim errors As String = Shown(Sub()
                                             F.rbPEAK.Checked = True
@@ -296,16 +311,4 @@ Public Class DevicesTabTests
         Assert.Equal(0, Library().GetDeviceParams(CByte(8 * d), values))
         Return values
     End Function
-
-    ''' <summary>stubs/m208-device.sh with these arguments, for $M208_PORT.</summary>
-    Private Sub StandIn(ByVal ParamArray args() As String)
-        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        While Not File.Exists(Path.Combine(dir.FullName, "stubs/m208-device.sh"))
-            dir = dir.Parent
-        End While
-        Using p As Process = Process.Start(New ProcessStartInfo("bash", Path.Combine(dir.FullName, "stubs/m208-device.sh") & " " & String.Join(" ", args)) With {.UseShellExecute = False})
-            Assert.True(p.WaitForExit(120000))
-            Assert.Equal(0, p.ExitCode)
-        End Using
-    End Sub
 End Class

@@ -190,6 +190,28 @@ Public Module Gui
         frm.Close()
     End Sub
 
+    ''' <summary>stubs/m208-device.sh with these arguments, for $M208_PORT.</summary>
+    Public Sub StandIn(ByVal ParamArray args() As String)
+        Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not File.Exists(Path.Combine(dir.FullName, "stubs/m208-device.sh"))
+            dir = dir.Parent
+        End While
+        Using p As Process = Process.Start(New ProcessStartInfo("bash", Path.Combine(dir.FullName, "stubs/m208-device.sh") & " " & String.Join(" ", args)) With {.UseShellExecute = False})
+            Assert.True(p.WaitForExit(120000))
+            Assert.Equal(0, p.ExitCode)
+        End Using
+    End Sub
+
+    ''' <summary>Restarts the stand-in with one of its faults ($M208_BUSY, $M208_SHORTED) set to this value.</summary>
+    Public Sub StandInWith(ByVal fault As String, ByVal value As String)
+        Environment.SetEnvironmentVariable(fault, value)
+        Try
+            StandIn("start")
+        Finally
+            Environment.SetEnvironmentVariable(fault, Nothing)
+        End Try
+    End Sub
+
     Private Function AllControls(ByVal parent As Control) As List(Of Control)
         Dim result As New List(Of Control)
         For Each ctl As Control In parent.Controls

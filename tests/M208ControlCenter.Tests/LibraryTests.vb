@@ -74,6 +74,17 @@ Public Class LibraryTests
                 Assert.Equal(band.Item2, Channel(3)(8))
                 Assert.Equal(band.Item1, threshold)
             Next
+            ' the same values come back under a culture with the point as decimal sign
+            Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+            Try
+                Dim sensitivity As Single = 0.5F, threshold As Single = 2.567F
+                Ok(Dev.SetSensitivity(3, sensitivity))
+                Ok(Dev.SetAlarmThreshold(3, threshold))
+                Assert.Equal({0.5F, 2.567F}, {sensitivity, threshold})
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = culture
+            End Try
             Ok(Dev.SetMeasurement(3, M208.Switch.off))
             Ok(Dev.SetIEPE(3, M208.Switch.ON))
             Ok(Dev.SetHP(3, M208.Switch.ON))
@@ -216,5 +227,16 @@ Public Class LibraryTests
         ' 2: a port that can't be opened
         Ok(Dev.SetComPort("/dev/ttyS_COM_missing", 57600))
         Assert.Equal(2, CInt(Dev.GetChannelParams(1, x)))
+        ' 7: a busy device, also while the channels are counted
+        Ok(Dev.SetComPort(Port, 57600))
+        StandInWith("M208_BUSY", "N")
+        Try
+            Assert.Equal(7, CInt(Dev.GetSerialNumber(8, serial)))
+            Dim channels As Byte = 16
+            Assert.Equal(7, CInt(Dev.GetNrOfChannels(channels)))
+            Assert.Equal(0, CInt(channels))
+        Finally
+            StandIn("start")
+        End Try
     End Sub
 End Class

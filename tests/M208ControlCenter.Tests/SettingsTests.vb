@@ -130,7 +130,7 @@ Public Class SettingsTests
     Public Sub TemperatureMonitoringColoursLogsAndShowsTheEventsWhichExitSaves()
         Dim colours As Func(Of String) = Function() Ui(Function() String.Join(",", F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.BackColor.Name)))
         Dim tips As Func(Of String()) = Function() Ui(Function() F.tnDevices.Nodes.Cast(Of TreeNode).Select(Function(n) n.ToolTipText).ToArray())
-        Dim log As String
+        Dim log, former As String
         StartWithDevices()
         Try
             Assert.Equal(New String() {"M208 Control Center" & vbLf & Resources.strNoTempEvents}, Dialog(Sub() F.btnTempEvents.PerformClick()))
@@ -156,12 +156,19 @@ Public Class SettingsTests
             Assert.Contains(vbTab & "1" & vbTab & "123456" & vbTab & "2" & vbTab & "-" & vbTab, log)
             Assert.DoesNotContain(vbTab & "123456" & vbTab & "0" & vbTab, log)
             Assert.False(Ui(Function() F.btnTempEvents.Enabled))
+            ' A long run: at 1 MiB characters the log of read errors is saved and starts again.
+            Ui(Sub() M208ControlCenter.GlobalerCode.strTempProtokoll &= New String("-"c, 1024 * 1024))
+            WaitFor(Function() M208ControlCenter.GlobalerCode.strTempProtokoll.StartsWith("Former Events saved under: "), "the log saved and started again")
+            former = M208ControlCenter.GlobalerCode.strTempProtokoll.Split(vbCr)(0)
+            Dim text As String = File.ReadAllText(Path.Combine(WorkDir, former.Substring(27).Replace("\", "/")))
+            Assert.StartsWith(log, text)
+            Assert.EndsWith("EOF", text)
         Finally
             [Stop]()
         End Try
         Dim saved As String() = Dialogs.Last().Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
         Assert.Equal(Resources.strSavedTempLogFile, saved(1))
-        Assert.StartsWith(log, File.ReadAllText(Path.Combine(WorkDir, saved(2).Replace("\", "/"))))
+        Assert.StartsWith(former, File.ReadAllText(Path.Combine(WorkDir, saved(2).Replace("\", "/"))))
     End Sub
 
     <Fact>
