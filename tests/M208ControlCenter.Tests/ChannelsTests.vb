@@ -190,7 +190,7 @@ Public Class ChannelsTests
     Public Sub C2to8_DeviceErrorShowsMessageAndRedrawsTheChannel()
         P.Reset(12)
         Open(2)
-        Standin("stop")
+        StandIn("stop")
         Try
             Dim dialogs As List(Of String) = Dialog(Sub() F.cbGainCh4.SelectedIndex = 3)
             Assert.Contains(Res.strComPortError, Shown(dialogs))
@@ -199,20 +199,9 @@ Public Class ChannelsTests
             Assert.Contains(Res.strComPortError, Shown(dialogs))
             Assert.True(Ui(Function() F.rbCHON4.Checked))
         Finally
-            Standin("start")
+            StandIn("start")
         End Try
         Assert.Equal("0", P.X(12).Substring(1, 1))
-    End Sub
-
-    ''' <summary>Stops or starts the device stand-in on this port (stop: the port is gone, error 2).</summary>
-    Private Shared Sub Standin(ByVal verb As String)
-        Dim root As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(New Uri(GetType(ChannelsTests).Assembly.CodeBase).LocalPath), "../../../../.."))
-        Dim info As New ProcessStartInfo("bash", "stubs/m208-device.sh " & verb) With {.WorkingDirectory = root, .UseShellExecute = False}
-        info.EnvironmentVariables("M208_PORT") = ChannelsProgram.Port
-        Using run As Process = Process.Start(info)
-            Assert.True(run.WaitForExit(120000), "m208-device.sh " & verb)
-            Assert.Equal(0, run.ExitCode)
-        End Using
     End Sub
 
     <Fact>
@@ -293,7 +282,7 @@ Public Class ChannelsTests
             Tick(3)
             Assert.Equal("! IEPE SHORT !|Red", Ui(Function() F.txtVCh3.Text & "|" & F.txtVCh3.ForeColor.Name))
         Finally
-            Standin("start")
+            StandIn("start")
         End Try
     End Sub
 
