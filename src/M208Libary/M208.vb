@@ -126,7 +126,7 @@ Public Class M208
         ' gives "#05V" + CR. Channels from 0 up to byMaxChannel inclusive pass the check above.
         Dim strCode As String ' Code to send
         ' Channel number
-        strCode = "#" + Format(Channel, "00").ToString + "V" + vbCr ' Ad suffix of CR
+        strCode = "#" + Format(Channel, "00") + "V" + vbCr ' Ad suffix of CR
 
         Try
             ' Each call opens the port and closes it again at End Using. No port stays open
@@ -148,7 +148,7 @@ Public Class M208
                         ' stays 0 until SetComPort or SetDeviceBaudrate has been called, so one of
                         ' them should run before any query.
                         Thread.Sleep(intReadtimeout)
-                        Value = Serialport.ReadExisting.ToString 'Read message
+                        Value = Serialport.ReadExisting 'Read message
 
                         ' A busy device answers with text containing BUSY. The value is cleared so
                         ' that callers never receive the busy text as a measurement.
@@ -214,7 +214,7 @@ Public Class M208
         Dim strCode As String
 
         'Channelparameters
-        strCode = "#" + Format(Channel, "00").ToString + "X" + vbCr
+        strCode = "#" + Format(Channel, "00") + "X" + vbCr
 
         Try
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -228,7 +228,7 @@ Public Class M208
                     If Serialport.BytesToRead >= 1 Then 'AAnswer found
 
                         Thread.Sleep(intReadtimeout)
-                        strParameters = Serialport.ReadExisting.ToString
+                        strParameters = Serialport.ReadExisting
 
                         If strParameters.Contains("BUSY") Then
                             ' answer is invalid
@@ -404,7 +404,7 @@ Endsub:
         Dim strCode As String
 
         'Device parameters
-        strCode = "#" + Format(Channel, "00").ToString + "Y" + vbCr
+        strCode = "#" + Format(Channel, "00") + "Y" + vbCr
 
         Try
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -417,7 +417,7 @@ Endsub:
                 While tsDauer.Seconds < 0.2
                     If Serialport.BytesToRead >= 1 Then 'Answer found
                         Thread.Sleep(intReadtimeout)
-                        strParameters = Serialport.ReadExisting.ToString
+                        strParameters = Serialport.ReadExisting
 
                         If strParameters.Contains("BUSY") Then
                             ' answer is invalid
@@ -451,13 +451,13 @@ Endsub:
             ' returns conComErr.
             Select Case CInt(strParameters.Substring(22, 1)) 'BAUDRATE
                 Case 0
-                    DeviceParameters(1) = CStr(19200)
+                    DeviceParameters(1) = "19200"
                 Case 1
-                    DeviceParameters(1) = CStr(38400)
+                    DeviceParameters(1) = "38400"
                 Case 2
-                    DeviceParameters(1) = CStr(57600)
+                    DeviceParameters(1) = "57600"
                 Case 3
-                    DeviceParameters(1) = CStr(115200)
+                    DeviceParameters(1) = "115200"
                 Case Else
                     DeviceParameters(1) = CStr(intBaudrate)
             End Select
@@ -525,7 +525,7 @@ Endsub:
         Dim strCode As String
 
         ' Device parameters
-        strCode = "#" + Format(Channel, "00").ToString + "Y" + vbCr
+        strCode = "#" + Format(Channel, "00") + "Y" + vbCr
 
         Try
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -539,7 +539,7 @@ Endsub:
                     If Serialport.BytesToRead >= 1 Then 'Answer found
 
                         Thread.Sleep(intReadtimeout)
-                        strParameters = Serialport.ReadExisting.ToString
+                        strParameters = Serialport.ReadExisting
 
                         If strParameters.Contains("BUSY") Then
                             ' answer is invalid
@@ -598,7 +598,7 @@ Endsub:
         Dim strCode As String
 
         'Serial number
-        strCode = "#" + Format(Channel, "00").ToString + "N" + vbCr
+        strCode = "#" + Format(Channel, "00") + "N" + vbCr
 
         Try
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -613,7 +613,7 @@ Endsub:
                     If Serialport.BytesToRead >= 1 Then 'Answer found
 
                         Thread.Sleep(intReadtimeout)
-                        Serialnumber = Serialport.ReadExisting.ToString
+                        Serialnumber = Serialport.ReadExisting
 
                         If Serialnumber.Contains("BUSY") Then
                             ' answer is invalid
@@ -680,7 +680,7 @@ Endsub:
         Dim strCode As String
 
         ' Answerstring
-        strCode = "#" + Format(Channel, "00").ToString + "T" + vbCr
+        strCode = "#" + Format(Channel, "00") + "T" + vbCr
 
         Try
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -697,7 +697,7 @@ Endsub:
                         Thread.Sleep(intReadtimeout)
                         ' There is no BUSY check inside the loop. The raw text is returned as
                         ' received and classified here; without an answer conTOE stays.
-                        Parameters = Serialport.ReadExisting.ToString
+                        Parameters = Serialport.ReadExisting
 
                         ' TEDS ERROR must be tested before ERROR, because any answer that contains the
                         ' first also contains the second.
@@ -759,7 +759,7 @@ Endsub:
         Dim strCode As String
 
         'Answerstring
-        strCode = "#" + Format(Channel, "00").ToString + "W" + vbCr
+        strCode = "#" + Format(Channel, "00") + "W" + vbCr
 
         Try
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -772,7 +772,7 @@ Endsub:
                 While tsDauer.Seconds < 0.2 'Check time elapsed and signal received
                     If Serialport.BytesToRead >= 1 Then 'Answer found
                         Thread.Sleep(intReadtimeout)
-                        strParameters = Serialport.ReadExisting.ToString
+                        strParameters = Serialport.ReadExisting
                         ' Any answer counts as received at this point. Its content is classified
                         ' after the port has been closed.
                         intCodeState = conOK
@@ -855,7 +855,7 @@ Endsub:
         Dim intCodeState As Byte = conTOE
         Dim strCode As String
 
-        strCode = "#" + Format(Channel, "00").ToString + "D" + vbCr
+        strCode = "#" + Format(Channel, "00") + "D" + vbCr
 
         Try
             Using serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -868,7 +868,7 @@ Endsub:
                         Thread.Sleep(intReadtimeout)
                         ' The calibration text is returned unparsed, with its L, T and D blocks
                         ' left for the caller to split.
-                        Parameters = serialport.ReadExisting.ToString
+                        Parameters = serialport.ReadExisting
 
                         If Parameters.Contains("BUSY") Then
                             intCodeState = conBusy
@@ -890,7 +890,7 @@ Endsub:
 
     End Function
     '----------------------------------------------------------------------------------------------------
-    ' Function:         GetNumberOfChannels()
+    ' Function:         GetNrOfChannels()
     ' Objective:        Query the devices number of channels
     '
     ' Paramters:        Channels    < byte >    Variable to store the number of channels
@@ -914,21 +914,21 @@ Endsub:
             intReturnvalue = GetSerialNumber(intChannels, strSerial)
 
             Select Case intReturnvalue
-                Case 1
+                Case conError
                     Channels = 0
                     byMaxChannel = 0
                     Return conError
-                Case 2
+                Case conComErr
                     Channels = 0
                     byMaxChannel = 0
                     Return conComErr
                 ' conTOE also covers a channel that has no sensor or whose serial number fails the
                 ' plausibility test. A missing block and an unequipped first channel of a block
                 ' therefore read the same.
-                Case 4
+                Case conTOE
                     intReturnvalue = intChannels
                     Exit Do
-                Case 7
+                Case conBusy
                     Channels = 0
                     byMaxChannel = 0
                     Return conBusy
@@ -993,7 +993,7 @@ Endsub:
 
     End Function
     '----------------------------------------------------------------------------------------------------
-    ' Function:         SetAmplifieGain()
+    ' Function:         SetGain()
     ' Objective:        Set the channels amplifier gain
     '
     ' Paramters:        Channel     < byte = (0 - 63)>  Channelnumber
@@ -1015,7 +1015,7 @@ Endsub:
         Dim strCode As String
 
         'Gain
-        strCode = "#" + Format(Channel, "00").ToString + "G" + CStr(Gain) + vbCr
+        strCode = "#" + Format(Channel, "00") + "G" + CStr(Gain) + vbCr
 
         Try
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -1129,7 +1129,7 @@ Endsub:
         End Select
 
         'Transmission message
-        strCode = "#" + Format(Channel, "00").ToString + "S" + strSensitivity + vbCr
+        strCode = "#" + Format(Channel, "00") + "S" + strSensitivity + vbCr
 
         Try
 
@@ -1186,7 +1186,7 @@ Endsub:
 
     End Function
     '----------------------------------------------------------------------------------------------------
-    ' Function:         SetMeasurementMode()
+    ' Function:         SetMeasurement()
     ' Objective:        Set the channels measurement mode: Measurement active or off
     '
     '
@@ -1208,7 +1208,7 @@ Endsub:
         Dim strCode As String
 
         'Transmition message:
-        strCode = "#" + Format(Channel, "00").ToString + "M" + CStr(Measurement) + vbCr
+        strCode = "#" + Format(Channel, "00") + "M" + CStr(Measurement) + vbCr
 
         Try
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -1282,7 +1282,7 @@ Endsub:
         Dim strCode As String
 
         'IEPE
-        strCode = "#" + Format(Channel, "00").ToString + "I" + CStr(IEPE) + vbCr
+        strCode = "#" + Format(Channel, "00") + "I" + CStr(IEPE) + vbCr
         Try
 
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -1351,7 +1351,7 @@ Endsub:
         Dim strCode As String
 
         'Sending message in buffer:
-        strCode = "#" + Format(Channel, "00").ToString + "U" + CStr(DisplayUnit) + vbCr
+        strCode = "#" + Format(Channel, "00") + "U" + CStr(DisplayUnit) + vbCr
         Try
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
 
@@ -1394,7 +1394,7 @@ Endsub:
         Return intState
     End Function
     '----------------------------------------------------------------------------------------------------
-    ' Function:         SetHighpass()
+    ' Function:         SetHP()
     ' Objective:        Set the channels high pass filter
     '
     ' Paramters:        Channel     < byte = (0 - 63)>  Channelnumber
@@ -1415,7 +1415,7 @@ Endsub:
         Dim strCode As String
 
         ' Sending message in buffer:
-        strCode = "#" + Format(Channel, "00").ToString + "H" + CStr(Highpass) + vbCr
+        strCode = "#" + Format(Channel, "00") + "H" + CStr(Highpass) + vbCr
 
         Try
 
@@ -1485,7 +1485,7 @@ Endsub:
         Dim strCode As String
 
         'send
-        strCode = "#" + Format(Channel, "00").ToString + "C" + vbCr
+        strCode = "#" + Format(Channel, "00") + "C" + vbCr
         Try
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
 
@@ -1554,7 +1554,7 @@ Endsub:
         Dim strCode As String
 
         'Code for sending
-        strCode = "#" + Format(Channel, "00").ToString + "R" + vbCr
+        strCode = "#" + Format(Channel, "00") + "R" + vbCr
         Try
 
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -1633,7 +1633,7 @@ Endsub:
         Dim strCode As String
 
         ' sending code
-        strCode = "#" + Format(Channel, "00").ToString + "E" + EEPROMstring + vbCr
+        strCode = "#" + Format(Channel, "00") + "E" + EEPROMstring + vbCr
         Try
 
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -1720,7 +1720,7 @@ Endsub:
         Dim strCode As String
 
         'Send code
-        strCode = "#" + Format(Channel, "00").ToString + "E" + Applstring + vbCr
+        strCode = "#" + Format(Channel, "00") + "E" + Applstring + vbCr
 
         'open COM - Port
         Try
@@ -1786,7 +1786,7 @@ Endsub:
         Dim strCode As String
 
         ' Send code
-        strCode = "#" + Format(Channel, "00").ToString + "P" + CStr(DisplayUnit) + vbCr
+        strCode = "#" + Format(Channel, "00") + "P" + CStr(DisplayUnit) + vbCr
 
         Try
 
@@ -1887,7 +1887,7 @@ Endsub:
         intCodeState = conTOE 'Standard
 
         ' For example, 38400 on channel 0 gives "#00B1" + CR.
-        strCode = "#" + Format(Channel, "00").ToString + "B" + CStr(Baudrate) + vbCr
+        strCode = "#" + Format(Channel, "00") + "B" + CStr(Baudrate) + vbCr
 
         Try
 
@@ -1954,7 +1954,7 @@ Endsub:
         Dim strCode As String
 
         'code for message to be sent
-        strCode = "#" + Format(Channel, "00").ToString + "O" + CStr(Relais) + vbCr
+        strCode = "#" + Format(Channel, "00") + "O" + CStr(Relais) + vbCr
         Try
 
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -2059,7 +2059,7 @@ Endsub:
         End Select
 
         ' Code for sending full message
-        Dim strCode As String = "#" + Format(channel, "00").ToString + "L" + strThreshold + vbCr
+        Dim strCode As String = "#" + Format(channel, "00") + "L" + strThreshold + vbCr
 
         Try
 
@@ -2142,7 +2142,7 @@ Endsub:
         Dim strCode As String
 
         'Code for message to be sent
-        strCode = "#" + Format(Channel, "00").ToString + "K" + CStr(Keylock) + vbCr
+        strCode = "#" + Format(Channel, "00") + "K" + CStr(Keylock) + vbCr
         Try
 
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -2207,7 +2207,7 @@ Endsub:
         Dim strCode As String
 
         'Message sending code
-        strCode = "#" + Format(Channel, "00").ToString + "Z" + CStr(Beeper) + vbCr
+        strCode = "#" + Format(Channel, "00") + "Z" + CStr(Beeper) + vbCr
         Try
 
             Using Serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -2291,7 +2291,7 @@ Endsub:
         Dim strCode As String
 
         'Create message sending code
-        strCode = "#" + Format(Channel, "00").ToString + "J" + CStr(Sensor) + CStr(Output) + vbCr
+        strCode = "#" + Format(Channel, "00") + "J" + CStr(Sensor) + CStr(Output) + vbCr
 
         Try
             Using serialport As SerialPort = My.Computer.Ports.OpenSerialPort(strComPort, intBaudrate, constParity, constDatenbits, constStopbits)
@@ -2365,7 +2365,6 @@ Endsub:
         'Builds up the device name
         Dim intState As Byte
         Dim chrNext As Char
-        Dim chrNew As Char
         Dim intCodeState As Byte
         Dim strNext As String = ""
         Dim strCode As String
@@ -2374,7 +2373,6 @@ Endsub:
         ' The length never changes.
         For Count As Integer = 0 To Name.Length - 1 'Name as specified it will be converted to numbers and letters
             chrNext = Name(Count)
-            Dim intAsciicode As Integer = Asc(chrNext)
 
             Select Case True
 
@@ -2386,8 +2384,7 @@ Endsub:
                     strNext = strNext & chrNext
 
                 Case Asc(chrNext) >= 97 And Asc(chrNext) <= 122 'Lower case letters will be changed to capital letters
-                    chrNew = Chr(Asc(chrNext) - 32)
-                    strNext = strNext & chrNew
+                    strNext = strNext & Chr(Asc(chrNext) - 32)
 
                 Case Asc(chrNext) = 32 'space
                     strNext = strNext & chrNext
@@ -2404,7 +2401,7 @@ Endsub:
         Name = strNext 'full name
 
         ' Code for sending full name
-        strCode = "#" + Format(Channel, "00").ToString + "F" + Name + vbCr
+        strCode = "#" + Format(Channel, "00") + "F" + Name + vbCr
 
         intCodeState = conTOE ' Standard
         ' Send message to com port
