@@ -8,14 +8,14 @@ Public Class Versionsanzeige
     ''' </summary>
     ''' <param name="sender">Sender des Events.</param>
     ''' <param name="e">Bezugsparameter des Events.</param>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Versionsanzeige_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ''Fenster Titeländerung, Übersetzung
         Me.Text = My.Resources.strVersionhistory & " M208 Control Center"
         'Suche nach Index bei Substring leer, ohne Klammerung
         Dim intIndex As Integer = My.Resources.Version.IndexOf("[")
         ' The Version resource must contain "[": everything before the first one is dropped, and
         ' without one IndexOf returns -1 and Substring throws.
-        txtVersion.Text = "Aktuelle Programmversion:" & vbCrLf & strProgrammversion & vbCrLf & "M208 Klassenbibliotheksversion: 1.5" & vbCrLf & "---------------------------------------------------------------------------" & vbCrLf & My.Resources.Version.Substring(intIndex)
+        txtVersion.Text = "Aktuelle Programmversion:" & vbCrLf & strProgrammversion & vbCrLf & "M208 Klassenbibliotheksversion: " & M208Libary.M208.LibVersion & vbCrLf & "---------------------------------------------------------------------------" & vbCrLf & My.Resources.Version.Substring(intIndex)
     End Sub
 
     ''' <summary>

@@ -2,8 +2,7 @@ Imports System.Xml.Serialization
 Imports System.IO.Ports
 Imports System.ComponentModel
 
-Imports M208Library
-Imports M208Library.RS232
+Imports M208Libary
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

@@ -1,5 +1,5 @@
 Imports System.IO
-Imports M208Library
+Imports M208Libary
 Imports System.Reflection
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,5 @@
 Option Explicit On
-Imports M208Library
-Imports M208Library.clsWAVconverter
+Imports M208Libary
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmMain
