@@ -283,9 +283,9 @@ Module GlobalerCode
         Dim sw As StreamWriter
         Dim intRow As Integer
         Dim strRow As String
-        Dim intDevice, cDevice As Integer
-        Dim intChannel As Integer
-        Dim drNew As DataRow
+        Dim intDevice, intChannelColumn As Integer
+        Dim intDeviceColumn As Integer
+        Dim drChannel As DataRow
 
         Try
             sw = New StreamWriter("C:\Users\Public\Documents\Belvora Radebeul\M208CC\M208CC.ini", False, System.Text.Encoding.UTF8)
@@ -327,11 +327,11 @@ Module GlobalerCode
                             strRow = ""
 
                             For intDevice = 0 To (dtDevices.Rows.Count - 1)
-                                For intChannel = 0 To (frmMain.dgvDevices.Columns.Count - 1)
-                                    If intChannel = 0 Then
-                                        strRow = CStr(dtDevices.Rows(intDevice)(intChannel))
+                                For intDeviceColumn = 0 To (frmMain.dgvDevices.Columns.Count - 1)
+                                    If intDeviceColumn = 0 Then
+                                        strRow = CStr(dtDevices.Rows(intDevice)(intDeviceColumn))
                                     Else
-                                        strRow = Replace(strRow & vbTab & dtDevices.Rows(intDevice)(intChannel), vbNewLine, "")
+                                        strRow = Replace(strRow & vbTab & dtDevices.Rows(intDevice)(intDeviceColumn), vbNewLine, "")
                                     End If
                                 Next
 
@@ -347,12 +347,12 @@ Module GlobalerCode
                             'Daten von Kanälen
                             strRow = ""
 
-                            For Each drNew In dtChannels.Rows
-                                For cDevice = 0 To (dtChannels.Columns.Count - 1)
-                                    If cDevice = 0 Then
-                                        strRow = CStr(drNew(cDevice))
+                            For Each drChannel In dtChannels.Rows
+                                For intChannelColumn = 0 To (dtChannels.Columns.Count - 1)
+                                    If intChannelColumn = 0 Then
+                                        strRow = CStr(drChannel(intChannelColumn))
                                     Else
-                                        strRow = Replace(strRow & vbTab & drNew(cDevice), vbNewLine, "")
+                                        strRow = Replace(strRow & vbTab & drChannel(intChannelColumn), vbNewLine, "")
                                     End If
                                 Next
 
@@ -584,7 +584,7 @@ Module GlobalerCode
 
         ' Loop through each control in the page
         For Each ctrl In ctrls
-            s = ctrl.Name.ToString
+            s = ctrl.Name
 
             Select Case True
 
@@ -1198,16 +1198,16 @@ Module GlobalerCode
 
     Public Function SaveTempLogFile() As String
         Dim strFilename As String
-        Dim sr As StreamWriter
+        Dim sw As StreamWriter
 
         If strTempProtokoll.Length <= 75 Then Return "EMPTY"
 
         Try
 
             strFilename = "C:\Users\Public\Documents\Belvora Radebeul\M208CC\M208TempEvents" & Format(Now, "ddMMyyyy-HHmmss") & ".txt"
-            sr = New StreamWriter(strFilename, False, System.Text.Encoding.UTF8)
-            sr.Write(strTempProtokoll)
-            sr.Close()
+            sw = New StreamWriter(strFilename, False, System.Text.Encoding.UTF8)
+            sw.Write(strTempProtokoll)
+            sw.Close()
             Return strFilename
 
         Catch ex As Exception

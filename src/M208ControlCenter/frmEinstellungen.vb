@@ -2,7 +2,7 @@ Imports System.IO
 
 Public Class frmEinstellungen
 
-    Dim start As Boolean = False
+    Dim bRestartUpdater As Boolean = False
     Private Sub frmEinstellungen_Load(ByVal sender As System.Object, ByVal e _
     As System.EventArgs) Handles MyBase.Load
 
@@ -15,11 +15,11 @@ Public Class frmEinstellungen
         ' the end of Load.
         GlobalerCode.bSet = False
 
-        ' The channel updater is paused while this dialog is open. start records that this dialog
-        ' paused it, so FormClosing turns it back on.
+        ' The channel updater is paused while this dialog is open. bRestartUpdater records that this
+        ' dialog paused it, so FormClosing turns it back on.
         If frmMain.tDeviceChannelsUpdater.Enabled = True Then
             frmMain.tDeviceChannelsUpdater.Enabled = False
-            start = True
+            bRestartUpdater = True
         End If
 
         Try
@@ -146,9 +146,9 @@ Public Class frmEinstellungen
                     If dtDevices.Rows.Count > 1 Then
 
                         If frmMain.tcFormMain.SelectedIndex <> 0 Then
-                            ' Clearing start means closing this dialog will not re-enable the
-                            ' updater timer.
-                            start = False
+                            ' Clearing bRestartUpdater means closing this dialog will not re-enable
+                            ' the updater timer.
+                            bRestartUpdater = False
                             frmMain.tcFormMain.SelectTab(0)
                             frmMain.Refresh()
                         End If
@@ -207,7 +207,7 @@ Public Class frmEinstellungen
                     If dtDevices.Rows.Count > 1 Then
 
                         If frmMain.tcFormMain.SelectedIndex <> 0 Then
-                            start = False
+                            bRestartUpdater = False
                             frmMain.tcFormMain.SelectTab(0)
                             frmMain.Refresh()
                         End If
@@ -452,11 +452,12 @@ Public Class frmEinstellungen
 
     Private Sub frmEinstellungen_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
-        ' The updater is re-enabled only if this dialog paused it and no reload cleared start.
-        If start = True Then
+        ' The updater is re-enabled only if this dialog paused it and no reload cleared
+        ' bRestartUpdater.
+        If bRestartUpdater = True Then
 
             frmMain.tDeviceChannelsUpdater.Enabled = True
-            start = False
+            bRestartUpdater = False
 
         End If
 

@@ -11,17 +11,17 @@ Partial Public Class frmMain
     Private Sub SetChannels(ByVal Data As DataRow, ByVal CIndex As Integer, ByVal SEIndex As Integer, ByVal ctrls As Control.ControlCollection, ByVal lock As Boolean)
 
         Dim ctrl1 As Control
-        Dim chkDiffpar As CheckBox
+        Dim chkHighpass As CheckBox
         Dim cbGain As ComboBox
-        Dim GBCase As GroupBox
+        Dim gbChannel As GroupBox
         Dim ctName As String
         Dim lbSU As Label
         Dim rbButton As RadioButton
-        Dim tbxt As TextBox
+        Dim txtBox As TextBox
         For Each ctrl1 In ctrls
 
 
-            ctName = ctrl1.Name.ToString()
+            ctName = ctrl1.Name
 
 
             Select Case True
@@ -30,22 +30,22 @@ Partial Public Class frmMain
                 ' control names must not contain another channel's pattern.
                 Case ctName.Contains("gbCh" & SEIndex.ToString)
 
-                    GBCase = CType(ctrl1, GroupBox)
+                    gbChannel = CType(ctrl1, GroupBox)
                     'GroupBox
-                    GBCase.Text = My.Resources.strChannel & " " & Format(CIndex, "00") & " - CH" & SEIndex.ToString
+                    gbChannel.Text = My.Resources.strChannel & " " & Format(CIndex, "00") & " - CH" & SEIndex.ToString
 
 
                     ' Only the group box is locked; the controls inside follow it through their
                     ' parent.
                     If lock Then
-                        GBCase.Enabled = False
+                        gbChannel.Enabled = False
                     Else
-                        GBCase.Enabled = True
+                        gbChannel.Enabled = True
                     End If
 
                 Case ctName.Contains("txtFilterCh" & SEIndex.ToString)
 
-                    tbxt = CType(ctrl1, TextBox)
+                    txtBox = CType(ctrl1, TextBox)
 
                     ' "S" and "D" show the integrator names. Any other value shows column 5 and
                     ' column 4 joined by " - ".
@@ -53,35 +53,35 @@ Partial Public Class frmMain
 
                         Case "S"
 
-                            tbxt.Text = My.Resources.strSingleIntegrator
+                            txtBox.Text = My.Resources.strSingleIntegrator
 
 
                         Case "D"
 
-                            tbxt.Text = My.Resources.strDoubleIntegrator
+                            txtBox.Text = My.Resources.strDoubleIntegrator
 
                         Case Else
 
-                            tbxt.Text = Data(5).ToString & " - " & Data(4).ToString
+                            txtBox.Text = Data(5).ToString & " - " & Data(4).ToString
 
 
                     End Select
 
                 Case ctName.Contains("txtVCh" & SEIndex.ToString)
 
-                    tbxt = CType(ctrl1, TextBox)
+                    txtBox = CType(ctrl1, TextBox)
 
-                    If tbxt.Text = "-" Then
-                        tbxt.Text = "-"
+                    If txtBox.Text = "-" Then
+                        txtBox.Text = "-"
                     Else
-                        tbxt.Text = tbxt.Text
+                        txtBox.Text = txtBox.Text
                     End If
 
                 Case ctName.Contains("cbxHPCh" & SEIndex.ToString)
 
-                    chkDiffpar = CType(ctrl1, CheckBox)
+                    chkHighpass = CType(ctrl1, CheckBox)
 
-                    chkDiffpar.Checked = CBool(Data(6))
+                    chkHighpass.Checked = CBool(Data(6))
 
 
                 Case ctName.Contains("cbGainCh" & SEIndex.ToString)
@@ -122,8 +122,8 @@ Partial Public Class frmMain
 
                 Case ctName.Contains("txtSenCH" & SEIndex.ToString)
 
-                    tbxt = CType(ctrl1, TextBox)
-                    tbxt.Text = CStr(Data(8))
+                    txtBox = CType(ctrl1, TextBox)
+                    txtBox.Text = CStr(Data(8))
 
                 Case ctName.Contains("lblSUCh" & SEIndex.ToString)
 
@@ -191,8 +191,8 @@ Partial Public Class frmMain
 
                 Case ctName.Contains("txtTHCh" & SEIndex.ToString)
 
-                    tbxt = CType(ctrl1, TextBox)
-                    tbxt.Text = Data.Item(13)
+                    txtBox = CType(ctrl1, TextBox)
+                    txtBox.Text = Data.Item(13)
 
             End Select
 
@@ -211,7 +211,7 @@ Partial Public Class frmMain
         tspbAction.Maximum = 8 'Anzahl an Channels für Progressbar Maximum setzen
 
 
-        Dim Parray() As String = {}
+        Dim strChannelProperties() As String = {}
         Dim byError As Byte
         ' Device n owns channels 8n-7 to 8n, e.g. device 2 gives 9 to 16. Devicenumber must be 1
         ' to 31, or the Byte assignments overflow.
@@ -222,7 +222,7 @@ Partial Public Class frmMain
         For Channel As Byte = startChannel To StopChannel
 
             'Channel Parameter holen
-            byError = M208.GetChannelParams(Channel, Parray)
+            byError = M208.GetChannelParams(Channel, strChannelProperties)
             ' The first device error aborts the refresh. Rows already updated keep their new
             ' values.
             If byError Then
@@ -236,22 +236,22 @@ Partial Public Class frmMain
 
                 If r(0) = Channel Then
 
-                    ' Only rows whose column 26 differs from Parray(11) are rewritten, so an
-                    ' unchanged value there keeps the stored settings as they are.
-                    If r(26) <> Parray(11) Then
+                    ' Only rows whose column 26 differs from strChannelProperties(11) are rewritten,
+                    ' so an unchanged value there keeps the stored settings as they are.
+                    If r(26) <> strChannelProperties(11) Then
 
-                        r(7) = Parray(0)
-                        r(8) = Parray(1)
-                        r(9) = Parray(2)
-                        r(3) = CType(Parray(3), Boolean)
-                        r(14) = CType(Parray(4), Boolean)
-                        r(11) = Parray(5)
-                        r(12) = CType(Parray(7), Boolean)
-                        r(13) = Parray(8)
-                        r(4) = Parray(9)
-                        r(5) = Parray(10)
-                        r(6) = CType(Parray(6), Boolean)
-                        r(26) = Parray(11)
+                        r(7) = strChannelProperties(0)
+                        r(8) = strChannelProperties(1)
+                        r(9) = strChannelProperties(2)
+                        r(3) = CType(strChannelProperties(3), Boolean)
+                        r(14) = CType(strChannelProperties(4), Boolean)
+                        r(11) = strChannelProperties(5)
+                        r(12) = CType(strChannelProperties(7), Boolean)
+                        r(13) = strChannelProperties(8)
+                        r(4) = strChannelProperties(9)
+                        r(5) = strChannelProperties(10)
+                        r(6) = CType(strChannelProperties(6), Boolean)
+                        r(26) = strChannelProperties(11)
 
                     End If
 
@@ -278,36 +278,33 @@ Partial Public Class frmMain
         If Not bSet Then Exit Sub
 
         Dim Channel As Byte
-        Dim MSR As String
         Dim datarow As DataRow
-        Dim Chartnum As Integer
+        Dim intRow As Integer
         Dim textbox As TextBox
-        Dim itag As String
-        Dim writetext As Boolean
-        Dim sens As Single
+        Dim strMeasurand As String
+        Dim bAlarm As Boolean
+        Dim sngThreshold As Single
         Dim bytError As Byte
-        Dim path As String
-        Dim Values() As String
-        Dim Path2 As String
-        Dim lowestbarvalue As Byte
-        Dim chartnumber As Integer
-        ' path aktuelle exe-Datei
-        Path2 = Reflection.Assembly.GetExecutingAssembly.Location
-        path = IO.Path.GetDirectoryName(Path2)
+        Dim strPath As String
+        Dim strAssemblyLocation As String
+        Dim byLocalChannel As Byte
+        Dim intSaturation As Integer
+        ' strPath aktuelle exe-Datei
+        strAssemblyLocation = Reflection.Assembly.GetExecutingAssembly.Location
+        strPath = IO.Path.GetDirectoryName(strAssemblyLocation)
         'string initilisieren
-        itag = ""
-        ReDim Values(0)
+        strMeasurand = ""
         textbox = DirectCast(sender, TextBox)
 
         ' Only the last character of the name is used, so control suffixes must be one digit.
         Channel = CType(textbox.Name.Substring(textbox.Name.Length - 1, 1), Byte)
-        lowestbarvalue = Channel
+        byLocalChannel = Channel
         ' Global channel = 8 * (byDevice - 1) + the last digit of the control name, e.g. device 2
         ' and txtVCh3 give 11. The local digit is kept for the level bar.
         Channel = CByte(8 * (byDevice - 1) + Channel)
 
         'messwert auslesen
-        bytError = M208.GetMeasurand(Channel, itag)
+        bytError = M208.GetMeasurand(Channel, strMeasurand)
         Try
 
 
@@ -316,48 +313,47 @@ Partial Public Class frmMain
                 ' modifierung französisch
                 Select Case True
 
-                    Case itag.Contains("OFF") ' ausgeschaltet
+                    Case strMeasurand.Contains("OFF") ' ausgeschaltet
                         textbox.Text = "OFF"
-                        SetSaturationBar(lowestbarvalue, 0)
-                    Case itag.Contains("OVERLOAD") ' überlast
+                        SetSaturationBar(byLocalChannel, 0)
+                    Case strMeasurand.Contains("OVERLOAD") ' überlast
 
                         textbox.Text = "OVERLOAD"
-                        SetSaturationBar(lowestbarvalue, 100)
+                        SetSaturationBar(byLocalChannel, 100)
 
-                    Case itag.Contains("IEPE SHORT") ' kurzschluss
+                    Case strMeasurand.Contains("IEPE SHORT") ' kurzschluss
                         textbox.Text = "! IEPE SHORT !" 'im Textfeld Anzeigen
                         textbox.ForeColor = Color.Red 'im Textfeld den Text in Rot
-                        SetSaturationBar(lowestbarvalue, 0)
+                        SetSaturationBar(byLocalChannel, 0)
 
                     Case Else
                         'valid measured values
 
-                        itag = Replace(Replace(itag.Replace("^", "²"), vbCrLf, ""), "@", "µ") 'ändere in channelfenster die ^ Zeichen in ² Zeichen
+                        strMeasurand = Replace(Replace(strMeasurand.Replace("^", "²"), vbCrLf, ""), "@", "µ") 'ändere in channelfenster die ^ Zeichen in ² Zeichen
 
                         ' The two characters before the last one of the reading are the bar level
                         ' in percent. A non-numeric pair throws and falls through to "WAIT...".
-                        Dim einheit As String = itag.Substring(itag.Length - 3, 2)
-                        chartnumber = CInt(itag.Substring(itag.Length - 3, 2))
+                        intSaturation = CInt(strMeasurand.Substring(strMeasurand.Length - 3, 2))
                         ' Only the first 16 characters are shown. A shorter reading throws here
                         ' and ends in the catch below.
-                        textbox.Text() = itag.Substring(0, 16)
+                        textbox.Text = strMeasurand.Substring(0, 16)
 
 
                         ' Levels below 5 are drawn as 5 so a small reading still shows a visible
                         ' bar.
-                        If chartnumber < 5 Then
-                            SetSaturationBar(lowestbarvalue, 5)
+                        If intSaturation < 5 Then
+                            SetSaturationBar(byLocalChannel, 5)
                         Else
-                            SetSaturationBar(lowestbarvalue, chartnumber)
+                            SetSaturationBar(byLocalChannel, intSaturation)
                         End If
 
 
                 End Select
 
                 ' update devicefenster p1 und p2 
-                For Chartnum = 0 To dtDevices.Rows.Count - 1
+                For intRow = 0 To dtDevices.Rows.Count - 1
 
-                    datarow = dtDevices.Rows(Chartnum)
+                    datarow = dtDevices.Rows(intRow)
                     If datarow(0) = byDevice Then
                         ' Sets RotatingDisplay to "ON" for the current device, and changes it only
                         ' when it isn't already "ON".
@@ -370,16 +366,16 @@ Partial Public Class frmMain
 
                 'übergabe der werte in channelfenster
 
-                For chartnum = 0 To dtChannels.Rows.Count - 1
+                For intRow = 0 To dtChannels.Rows.Count - 1
 
-                    datarow = dtChannels.Rows(chartnum)
+                    datarow = dtChannels.Rows(intRow)
 
                     If datarow(0) = Channel Then
 
-                        writetext = CBool(datarow(12)) 'wertheit wird y-achse begrenzt?
+                        bAlarm = CBool(datarow(12)) 'wertheit wird y-achse begrenzt?
                         ' The limit is stored with a point. It is switched to a comma before CSng,
                         ' which parses with the current culture.
-                        sens = CSng(Replace(CStr(datarow(13)), ".", ",")) 'y-achse begrenzung
+                        sngThreshold = CSng(Replace(CStr(datarow(13)), ".", ",")) 'y-achse begrenzung
                         Exit For
                     End If
 
@@ -387,15 +383,15 @@ Partial Public Class frmMain
 
                 'kleinere Werte als 5 sollen als 5 angezeit werden um die besser in Anwendung zu demonstrieren
 
-                If writetext Then
+                If bAlarm Then
 
                     ' With the limit enabled, an overload sounds the alarm and turns the text red
                     ' without a numeric check. An OFF or IEPE SHORT reply skips the check.
-                    If itag.Contains("OVERLOAD") Then
-                        If bAlarmsound Then My.Computer.Audio.Play(path + My.Resources.strSirene) ' alarmsound
+                    If strMeasurand.Contains("OVERLOAD") Then
+                        If bAlarmsound Then My.Computer.Audio.Play(strPath + My.Resources.strSirene) ' alarmsound
                         textbox.ForeColor = Color.Red ' Rot
                         Exit Sub
-                    ElseIf itag.Contains("OFF") Or itag.Contains("IEPE SHORT") Then
+                    ElseIf strMeasurand.Contains("OFF") Or strMeasurand.Contains("IEPE SHORT") Then
                         Exit Sub
 
                     End If
@@ -404,17 +400,17 @@ Partial Public Class frmMain
                     Try
                         ' The value is the first 5 characters. If they don't parse it becomes 0,
                         ' which is below any positive limit and shows green.
-                        meas = CSng(Replace((itag.Substring(0, 5)), ".", ","))
+                        meas = CSng(Replace(strMeasurand.Substring(0, 5), ".", ","))
                     Catch ex As Exception
                         meas = 0
                     End Try
 
 
-                    If meas < sens Then 'grenze checken
+                    If meas < sngThreshold Then 'grenze checken
 
                         textbox.ForeColor = Color.LimeGreen 'grün
                     Else
-                        If bAlarmsound Then My.Computer.Audio.Play(path + My.Resources.strSirene) 'in grenzen alarm
+                        If bAlarmsound Then My.Computer.Audio.Play(strPath + My.Resources.strSirene) 'in grenzen alarm
                         textbox.ForeColor = Color.Red 'Rot
 
 
@@ -446,19 +442,19 @@ Partial Public Class frmMain
         If bSet = False Then Exit Sub
 
         Dim combo As ComboBox = DirectCast(sender, ComboBox)
-        Dim BX As Byte = CType(combo.Name.Substring(combo.Name.Length - 1, 1), Byte)
-        BX = CByte(8 * (byDevice - 1) + BX)
+        Dim Channel As Byte = CType(combo.Name.Substring(combo.Name.Length - 1, 1), Byte)
+        Channel = CByte(8 * (byDevice - 1) + Channel)
         ' The combo index is sent as the unit code. The item order must match the Select in
         ' SetChannels.
-        Dim bytError As Byte = M208.SetChannelDisplayUnit(BX, CByte(combo.SelectedIndex))
+        Dim bytError As Byte = M208.SetChannelDisplayUnit(Channel, CByte(combo.SelectedIndex))
 
         If bytError = 0 Then
 
-            Dim Chartnum As Integer
+            Dim intRow As Integer
 
-            For Chartnum = 0 To dtChannels.Rows.Count - 1
-                Dim datarow As DataRow = dtChannels.Rows(Chartnum)
-                If datarow(0) = BX Then
+            For intRow = 0 To dtChannels.Rows.Count - 1
+                Dim datarow As DataRow = dtChannels.Rows(intRow)
+                If datarow(0) = Channel Then
 
                     Select Case combo.SelectedIndex
 
@@ -500,12 +496,12 @@ Partial Public Class frmMain
 
             Next
             ' Called on success and on failure, so the panel is redrawn from the table either way.
-            ShowChannel(BX)
+            ShowChannel(Channel)
 
         Else
 
             ShowFehler(bytError)
-            ShowChannel(BX)
+            ShowChannel(Channel)
 
         End If
 
@@ -518,19 +514,19 @@ Partial Public Class frmMain
 
         Dim combo As ComboBox = DirectCast(sender, ComboBox)
 
-        Dim BX As Byte = CType(combo.Name.Substring(combo.Name.Length - 1, 1), Byte)
-        BX = CByte(8 * (byDevice - 1) + BX)
+        Dim Channel As Byte = CType(combo.Name.Substring(combo.Name.Length - 1, 1), Byte)
+        Channel = CByte(8 * (byDevice - 1) + Channel)
         ' The combo index is cast to Gain, so the item order must match that enum.
-        Dim bytError As Byte = M208.SetGain(BX, CType(CByte(combo.SelectedIndex), Gain))
+        Dim bytError As Byte = M208.SetGain(Channel, CType(CByte(combo.SelectedIndex), Gain))
 
         If bytError = 0 Then
 
-            Dim Chartnum As Integer
-            For Chartnum = 0 To dtChannels.Rows.Count - 1
+            Dim intRow As Integer
+            For intRow = 0 To dtChannels.Rows.Count - 1
 
-                Dim datarow As DataRow = dtChannels.Rows(Chartnum)
+                Dim datarow As DataRow = dtChannels.Rows(intRow)
 
-                If datarow(0) = BX Then
+                If datarow(0) = Channel Then
                     datarow(7) = CByte(combo.SelectedIndex)
                     Exit For
                 End If
@@ -540,7 +536,7 @@ Partial Public Class frmMain
             ' On failure the table is left alone and ShowChannel redraws the channel from it,
             ' undoing the user's choice on screen.
             ShowFehler(bytError)
-            ShowChannel(BX)
+            ShowChannel(Channel)
         End If
 
 
@@ -550,24 +546,24 @@ Partial Public Class frmMain
 
         If bSet = False Then Exit Sub
         Dim checkbox As CheckBox = DirectCast(sender, CheckBox)
-        Dim BX As Byte = CType(checkbox.Name.Substring(checkbox.Name.Length - 1, 1), Byte)
-        BX = CByte(8 * (byDevice - 1) + BX)
+        Dim Channel As Byte = CType(checkbox.Name.Substring(checkbox.Name.Length - 1, 1), Byte)
+        Channel = CByte(8 * (byDevice - 1) + Channel)
         Dim bytError As Byte
         If checkbox.Checked Then
 
-            bytError = M208.SetHP(BX, Switch.ON)
+            bytError = M208.SetHP(Channel, Switch.ON)
         Else
-            bytError = M208.SetHP(BX, Switch.OFF)
+            bytError = M208.SetHP(Channel, Switch.OFF)
         End If
 
         If bytError = 0 Then
 
-            Dim Chartnum As Integer
-            For Chartnum = 0 To dtChannels.Rows.Count - 1
+            Dim intRow As Integer
+            For intRow = 0 To dtChannels.Rows.Count - 1
 
-                Dim datarow As DataRow = dtChannels.Rows(Chartnum)
+                Dim datarow As DataRow = dtChannels.Rows(intRow)
 
-                If datarow(0) = BX Then
+                If datarow(0) = Channel Then
                     datarow(6) = checkbox.Checked
                     Exit For
                 End If
@@ -576,7 +572,7 @@ Partial Public Class frmMain
 
         Else
             ShowFehler(bytError)
-            ShowChannel(BX)
+            ShowChannel(Channel)
 
         End If
 
@@ -590,16 +586,16 @@ Partial Public Class frmMain
 
         Dim textbox As TextBox = DirectCast(sender, TextBox)
 
-        Dim BX As Byte = CType(textbox.Name.Substring(textbox.Name.Length - 1, 1), Byte)
-        BX = CByte(8 * (byDevice - 1) + BX)
+        Dim Channel As Byte = CType(textbox.Name.Substring(textbox.Name.Length - 1, 1), Byte)
+        Channel = CByte(8 * (byDevice - 1) + Channel)
 
         Dim datarow As DataRow
-        Dim Chartnum As Integer
+        Dim intRow As Integer
 
-        For Chartnum = 0 To dtChannels.Rows.Count - 1
+        For intRow = 0 To dtChannels.Rows.Count - 1
 
-            datarow = dtChannels.Rows(Chartnum)
-            If datarow(0) = BX Then
+            datarow = dtChannels.Rows(intRow)
+            If datarow(0) = Channel Then
 
                 ' In V the sensitivity can't be changed; the user is told why and nothing is sent.
                 If datarow(11) = "V" Then
@@ -618,7 +614,7 @@ Partial Public Class frmMain
 
 
         ' Cancelling the InputBox returns an empty string and ends here.
-        If strSensitivity = "" Or False Then Exit Sub
+        If strSensitivity = "" Then Exit Sub
         ' preparing the . value of sensitive value to be calculatet
         strSensitivity = strSensitivity.Replace(".", ",")
 
@@ -631,15 +627,15 @@ Partial Public Class frmMain
         End Try
 
         Dim Bytefehler As Byte
-        Bytefehler = M208.SetSensitivity(BX, Sensitive)
+        Bytefehler = M208.SetSensitivity(Channel, Sensitive)
 
         If Bytefehler = 0 Then
             ' Written back with a point to match how the table stores sensitivities.
             textbox.Text = Sensitive.ToString.Replace(",", ".")
 
-            For Chartnum = 0 To dtChannels.Rows.Count - 1
-                datarow = dtChannels.Rows(Chartnum)
-                If datarow(0) = BX Then
+            For intRow = 0 To dtChannels.Rows.Count - 1
+                datarow = dtChannels.Rows(intRow)
+                If datarow(0) = Channel Then
                     datarow(8) = Sensitive.ToString.Replace(",", ".")
 
                     Exit For
@@ -647,7 +643,7 @@ Partial Public Class frmMain
             Next
         Else
             ShowFehler(Bytefehler)
-            ShowChannel(BX)
+            ShowChannel(Channel)
 
         End If
 
@@ -670,11 +666,11 @@ Partial Public Class frmMain
 
             If bytError = 0 Then
 
-                Dim chartnum As Integer
+                Dim intRow As Integer
 
-                For chartnum = 0 To dtChannels.Rows.Count - 1
+                For intRow = 0 To dtChannels.Rows.Count - 1
 
-                    Dim datarow As DataRow = dtChannels.Rows(chartnum)
+                    Dim datarow As DataRow = dtChannels.Rows(intRow)
 
                     If datarow(0) = Channel Then
 
@@ -717,10 +713,10 @@ Partial Public Class frmMain
             If bytError = 0 Then
 
 
-                Dim chartnum As Integer
-                For chartnum = 0 To dtChannels.Rows.Count - 1
+                Dim intRow As Integer
+                For intRow = 0 To dtChannels.Rows.Count - 1
 
-                    Dim datarow As DataRow = dtChannels.Rows(chartnum)
+                    Dim datarow As DataRow = dtChannels.Rows(intRow)
 
                     If datarow(0) = Channel Then
 
@@ -761,11 +757,11 @@ Partial Public Class frmMain
 
             If bytError = 0 Then
 
-                Dim chartnum As Integer
+                Dim intRow As Integer
 
-                For chartnum = 0 To dtChannels.Rows.Count - 1
+                For intRow = 0 To dtChannels.Rows.Count - 1
 
-                    Dim datarow As DataRow = dtChannels.Rows(chartnum)
+                    Dim datarow As DataRow = dtChannels.Rows(intRow)
 
                     If datarow(0) = Channel Then
 
@@ -801,11 +797,11 @@ Partial Public Class frmMain
 
             If Bytefehler = 0 Then
 
-                Dim chartnum As Integer
+                Dim intRow As Integer
 
-                For chartnum = 0 To dtChannels.Rows.Count - 1
+                For intRow = 0 To dtChannels.Rows.Count - 1
 
-                    Dim datarow As DataRow = dtChannels.Rows(chartnum)
+                    Dim datarow As DataRow = dtChannels.Rows(intRow)
 
                     If datarow(0) = Channel Then
 
@@ -854,11 +850,11 @@ Partial Public Class frmMain
 
             If bytError = 0 Then
 
-                Dim chartnum As Integer
+                Dim intRow As Integer
 
-                For chartnum = 0 To dtChannels.Rows.Count - 1
+                For intRow = 0 To dtChannels.Rows.Count - 1
 
-                    Dim datarow As DataRow = dtChannels.Rows(chartnum)
+                    Dim datarow As DataRow = dtChannels.Rows(intRow)
 
                     If datarow(0) = Channel Then
 
@@ -897,11 +893,11 @@ Partial Public Class frmMain
 
             If bytError = 0 Then
 
-                Dim chartnum As Integer
+                Dim intRow As Integer
 
-                For chartnum = 0 To dtChannels.Rows.Count - 1
+                For intRow = 0 To dtChannels.Rows.Count - 1
 
-                    Dim datarow As DataRow = dtChannels.Rows(chartnum)
+                    Dim datarow As DataRow = dtChannels.Rows(intRow)
 
                     If datarow(0) = Channel Then
 

@@ -81,7 +81,7 @@ Partial Public Class frmMain
 
         For Each ctrl As Control In ctrls
 
-            strControlname = ctrl.Name.ToString
+            strControlname = ctrl.Name
 
             Select Case True
 
@@ -94,7 +94,7 @@ Partial Public Class frmMain
                         tbShowValue.ForeColor = Color.Black
                         Me.txtVChX_Click(ctrl, earg)
                     Else
-                        Select Case (tbShowValue.ForeColor)
+                        Select Case tbShowValue.ForeColor
                             Case Is = Color.Black
                                 tbShowValue.ForeColor = Color.Gray
 
@@ -132,7 +132,7 @@ Partial Public Class frmMain
         If intRow = dtChannels.Rows.Count Then Exit Sub
 
         Dim rowChannel As DataRow = dtChannels.NewRow
-        Dim radEXP As RadioButton
+        Dim rbSender As RadioButton
         Dim earg As System.EventArgs
         Dim intCHID As Integer = CType(dgvChannels.Item(0, intRow).Value, Integer)
 
@@ -180,8 +180,8 @@ Partial Public Class frmMain
 
         ' The handlers read the channel from the sender's name, so this checked RadioButton is
         ' given the name of the target control.
-        radEXP = New RadioButton
-        radEXP.Checked = True
+        rbSender = New RadioButton
+        rbSender.Checked = True
         earg = Nothing
 
         Select Case True
@@ -201,11 +201,11 @@ Partial Public Class frmMain
                 ' Columns 3, 12 and 14 toggle: a True cell calls the OFF handler and a False cell
                 ' calls the ON handler.
                 If rowChannel.Item(intColumn) = True Then
-                    radEXP.Name = "rbCHOFF" & intCh
-                    Call CHOFFX_CheckedChanged(radEXP, earg)
+                    rbSender.Name = "rbCHOFF" & intCh
+                    Call CHOFFX_CheckedChanged(rbSender, earg)
                 Else
-                    radEXP.Name = "rbCHON" & intCh
-                    Call CHONX_CheckedChanged(radEXP, earg)
+                    rbSender.Name = "rbCHON" & intCh
+                    Call CHONX_CheckedChanged(rbSender, earg)
                 End If
 
             Case intColumn = 6
@@ -240,9 +240,9 @@ Partial Public Class frmMain
                 MouseToControlPoint("cbGainCh" & intCh.ToString, tpDeviceChannels.Controls)
 
             Case intColumn = 8
-                Dim txtEXP As New TextBox
-                txtEXP.Name = "txtSenCH" & intCh.ToString
-                Call txtSenCHX_Click(txtEXP, earg)
+                Dim txtSender As New TextBox
+                txtSender.Name = "txtSenCH" & intCh.ToString
+                Call txtSenCHX_Click(txtSender, earg)
 
             Case intColumn = 10
                 Call ShowDevice(byDevice, False)
@@ -260,25 +260,25 @@ Partial Public Class frmMain
 
             Case intColumn = 12
                 If rowChannel.Item(intColumn) = True Then
-                    radEXP.Name = "rbAlarmOffCh" & intCh
-                    Call rbAlarmOffChX_CheckedChanged(radEXP, earg)
+                    rbSender.Name = "rbAlarmOffCh" & intCh
+                    Call rbAlarmOffChX_CheckedChanged(rbSender, earg)
                 Else
-                    radEXP.Name = "rbAlarmOnCh" & intCh
-                    Call rbAlarmOnChX_CheckedChanged(radEXP, earg)
+                    rbSender.Name = "rbAlarmOnCh" & intCh
+                    Call rbAlarmOnChX_CheckedChanged(rbSender, earg)
                 End If
 
             Case intColumn = 13
-                Dim txtEXP As New TextBox
-                txtEXP.Name = "txtTHCh" & intCh
-                Call txtTHChX_Click(txtEXP, earg)
+                Dim txtSender As New TextBox
+                txtSender.Name = "txtTHCh" & intCh
+                Call txtTHChX_Click(txtSender, earg)
 
             Case intColumn = 14
                 If rowChannel.Item(intColumn) = True Then
-                    radEXP.Name = "rbIEPEOFF" & intCh
-                    Call IEPEOFFX_CheckedChanged(radEXP, earg)
+                    rbSender.Name = "rbIEPEOFF" & intCh
+                    Call IEPEOFFX_CheckedChanged(rbSender, earg)
                 Else
-                    radEXP.Name = "rbIEPEON" & intCh
-                    Call IEPEONX_CheckedChanged(radEXP, earg)
+                    rbSender.Name = "rbIEPEON" & intCh
+                    Call IEPEONX_CheckedChanged(rbSender, earg)
                 End If
         End Select
 
@@ -296,7 +296,7 @@ Partial Public Class frmMain
 
         For Each ctrl As Control In ctrls
 
-            strControlname = ctrl.Name.ToString
+            strControlname = ctrl.Name
 
             If strControlname = Controlname Then
 

@@ -55,7 +55,7 @@ Partial Public Class frmMain
             ReDim strDeviceProperties(0)
             ReDim strChannelProperties(0)
 
-            Dim drTemp As DataRow
+            Dim drDevice As DataRow
             Dim i As Integer
             Dim j As Integer
             Dim n As Integer
@@ -100,9 +100,9 @@ Partial Public Class frmMain
                     ' The serial is compared as a number, so the stored "000123" matches a read
                     ' "123".
                     For j = 0 To dtDevices.Rows.Count - 1
-                        drTemp = dtDevices.Rows(j)
+                        drDevice = dtDevices.Rows(j)
                         ' Wenn Sensor bereits in Datenbank angelegt ist
-                        If CInt(drTemp("Serialnumber")) = CInt(strSerial) Then
+                        If CInt(drDevice("Serialnumber")) = CInt(strSerial) Then
 
                             ' A device already in the table is deleted and read in again, not
                             ' updated in place.
@@ -139,13 +139,13 @@ Partial Public Class frmMain
                             M208.GetCalData(CByte(i * 8), strCalData)
                             ' CR LF is stripped so the calibration data is stored as one line in
                             ' the table cell.
-                            strCalData = strCalData.Replace(Chr(13) & Chr(10), "")
+                            strCalData = strCalData.Replace(vbCrLf, "")
 
-                            drTemp = dtDevices.NewRow
+                            drDevice = dtDevices.NewRow
                             ' The value order must match the column order of dtDevices exactly.
                             ' CBool and CInt throw on text they cannot convert, and the Catch
                             ' below then closes the form.
-                            drTemp.ItemArray = New Object() {i, Format(CInt(strSerial), "000000").ToString, _
+                            drDevice.ItemArray = New Object() {i, Format(CInt(strSerial), "000000"), _
                                                         strDeviceProperties(0), _
                                                         Comport, Baudrate, _
                                                         strDeviceProperties(3), CBool(strDeviceProperties(2)), _
@@ -154,7 +154,7 @@ Partial Public Class frmMain
                                                         strDeviceProperties(4), _
                                                         strCalData, CInt(strDeviceProperties(8)), False}
 
-                            dtDevices.Rows.Add(drTemp)
+                            dtDevices.Rows.Add(drDevice)
 
                             Dim tnParent As New TreeNode
                             ' Name and Text use the same string. Name is the key that the
@@ -184,7 +184,7 @@ Partial Public Class frmMain
                                 ' device here. The number of entries must match the column layout
                                 ' of dtChannels.
                                 drChannel.ItemArray = New Object() {n, _
-                                    Format(CInt(strSerial), "000000").ToString, _
+                                    Format(CInt(strSerial), "000000"), _
                                     strDeviceProperties(0), _
                                     CBool(strChannelProperties(3)), strChannelProperties(9), _
                                     strChannelProperties(10), CBool(strChannelProperties(6)), _
@@ -228,10 +228,10 @@ Partial Public Class frmMain
 
                         ' M208 Kalibrierungsdaten auslesen
                         M208.GetCalData(CByte(i * 8), strCalData)
-                        strCalData = strCalData.Replace(Chr(13) & Chr(10), "")
+                        strCalData = strCalData.Replace(vbCrLf, "")
 
-                        drTemp = dtDevices.NewRow
-                        drTemp.ItemArray = New Object() {i, Format(CInt(strSerial), "000000").ToString, _
+                        drDevice = dtDevices.NewRow
+                        drDevice.ItemArray = New Object() {i, Format(CInt(strSerial), "000000"), _
                                                     strDeviceProperties(0), _
                                                     Comport, Baudrate, _
                                                     strDeviceProperties(3), CBool(strDeviceProperties(2)), _
@@ -240,7 +240,7 @@ Partial Public Class frmMain
                                                     strDeviceProperties(4), _
                                                     strCalData, CInt(strDeviceProperties(8)), False}
 
-                        dtDevices.Rows.Add(drTemp)
+                        dtDevices.Rows.Add(drDevice)
 
                         Dim tnParent As New TreeNode
                         tnParent.Name = "M208 #" & Format(CInt(strSerial), "000000") & " ID" & CStr(i)
@@ -261,7 +261,7 @@ Partial Public Class frmMain
                             ' Kanal in Datenbank eintragen
                             drChannel = dtChannels.NewRow
                             drChannel.ItemArray = New Object() {n, _
-                                Format(CInt(strSerial), "000000").ToString, _
+                                Format(CInt(strSerial), "000000"), _
                                 strDeviceProperties(0), _
                                 CBool(strChannelProperties(3)), strChannelProperties(9), _
                                 strChannelProperties(10), CBool(strChannelProperties(6)), _
@@ -295,10 +295,10 @@ Partial Public Class frmMain
 
                     ' M208 Kalibrierungsdaten auslesen
                     M208.GetCalData(CByte(i * 8), strCalData)
-                    strCalData = strCalData.Replace(Chr(13) & Chr(10), "")
+                    strCalData = strCalData.Replace(vbCrLf, "")
 
-                    drTemp = dtDevices.NewRow
-                    drTemp.ItemArray = New Object() {i, Format(CInt(strSerial), "000000").ToString, _
+                    drDevice = dtDevices.NewRow
+                    drDevice.ItemArray = New Object() {i, Format(CInt(strSerial), "000000"), _
                                                 strDeviceProperties(0), _
                                                 Comport, Baudrate, _
                                                 strDeviceProperties(3), CBool(strDeviceProperties(2)), _
@@ -307,7 +307,7 @@ Partial Public Class frmMain
                                                 strDeviceProperties(4), _
                                                 strCalData, CInt(strDeviceProperties(8)), False}
 
-                    dtDevices.Rows.Add(drTemp)
+                    dtDevices.Rows.Add(drDevice)
 
                     Dim tnParent As New TreeNode
                     tnParent.Name = "M208 #" & Format(CInt(strSerial), "000000") & " ID" & CStr(i)
@@ -328,7 +328,7 @@ Partial Public Class frmMain
                         ' Kanal in Datenbank eintragen
                         drChannel = dtChannels.NewRow
                         drChannel.ItemArray = New Object() {n, _
-                            Format(CInt(strSerial), "000000").ToString, _
+                            Format(CInt(strSerial), "000000"), _
                             strDeviceProperties(0), _
                             CBool(strChannelProperties(3)), strChannelProperties(9), _
                             strChannelProperties(10), CBool(strChannelProperties(6)), _
@@ -417,11 +417,11 @@ Partial Public Class frmMain
 
             Dim strDeviceProperties() As String
             Dim strChannelProperties() As String
-            Dim drTemp As System.Data.DataRow
+            Dim drDevice As System.Data.DataRow
             Dim n As Integer
             Dim bFound As Boolean
             Dim strSerial As String
-            Dim tmpError As Byte
+            Dim byError As Byte
             Dim strCalData As String
             Dim drChannel As DataRow
             Dim intIndex As Integer
@@ -437,8 +437,8 @@ Partial Public Class frmMain
 
             ' If the serial cannot be read, the device at this ID is treated as changed. Retry
             ' starts a new refresh through the refresh button.
-            tmpError = M208.GetSerialNumber(CByte(Device * 8), strSerial)
-            If tmpError Then
+            byError = M208.GetSerialNumber(CByte(Device * 8), strSerial)
+            If byError Then
                 Dim dlgResult As DialogResult = MessageBox.Show(My.Resources.strOtherDevice, "M208 Control Center", _
                     MessageBoxButtons.RetryCancel, MessageBoxIcon.Warning)
 
@@ -451,9 +451,9 @@ Partial Public Class frmMain
             ' Suche alle Boards nach der Seriennummer
             If dtDevices.Rows.Count <> 0 Then
                 For i = 0 To dtDevices.Rows.Count - 1
-                    drTemp = dtDevices.Rows(i)
+                    drDevice = dtDevices.Rows(i)
                     ' Wenn Sensor bereits in Datenbank angelegt ist
-                    If CInt(drTemp("Serialnumber")) = CInt(strSerial) Then
+                    If CInt(drDevice("Serialnumber")) = CInt(strSerial) Then
                         ' The matching row is deleted and re-added with fresh values. It keeps ID
                         ' Device and the port and baud rate given here.
                         bFound = True
@@ -482,10 +482,10 @@ Partial Public Class frmMain
 
                         ' M208 Kalibrierungsdaten auslesen
                         M208.GetCalData(CByte(Device * 8), strCalData)
-                        strCalData = strCalData.Replace(Chr(13) & Chr(10), "")
+                        strCalData = strCalData.Replace(vbCrLf, "")
 
-                        drTemp = dtDevices.NewRow
-                        drTemp.ItemArray = New Object() {Device, Format(CInt(strSerial), "000000").ToString, _
+                        drDevice = dtDevices.NewRow
+                        drDevice.ItemArray = New Object() {Device, Format(CInt(strSerial), "000000"), _
                                                     strDeviceProperties(0), _
                                                     ComPort, Baudrate, _
                                                     strDeviceProperties(3), CBool(strDeviceProperties(2)), _
@@ -496,7 +496,7 @@ Partial Public Class frmMain
 
                         ' A re-added row goes to the end of the table, so both grids are sorted by
                         ' their first column to restore the order by ID and by channel number.
-                        dtDevices.Rows.Add(drTemp)
+                        dtDevices.Rows.Add(drDevice)
                         ' Alle Kanäle auslesen,
                         ' ChannelID = BoardNr * 8 - Kanalnummer
                         ' Reihenfolge = Kanal Nummer
@@ -512,7 +512,7 @@ Partial Public Class frmMain
                             ' Kanal in Datenbank eintragen
                             drChannel = dtChannels.NewRow
                             drChannel.ItemArray = New Object() {n, _
-                                Format(CInt(strSerial), "000000").ToString, _
+                                Format(CInt(strSerial), "000000"), _
                                 strDeviceProperties(0), _
                                 CBool(strChannelProperties(3)), strChannelProperties(9), _
                                 strChannelProperties(10), CBool(strChannelProperties(6)), _
@@ -562,9 +562,9 @@ Partial Public Class frmMain
                 'Datensätze zurücksetzen
 
                 For i = 0 To dtDevices.Rows.Count - 1
-                    drTemp = dtDevices.Rows(i)
+                    drDevice = dtDevices.Rows(i)
                     ' Wenn Sensor in Datenbank angelegt ist
-                    If CInt(drTemp("DeviceID")) = Device Then
+                    If CInt(drDevice("DeviceID")) = Device Then
                         dtDevices.Rows(i).Delete()
                         ' Alle Kanäle von Gerät aus Datenbank löschen
                         For n = (8 * Device) - 7 To (8 * Device)

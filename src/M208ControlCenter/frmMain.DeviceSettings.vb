@@ -142,11 +142,11 @@ Partial Public Class frmMain
 
                 'Devices-Table updaten
                 Dim drDevice As DataRow
-                Dim intActualCh As Integer
+                Dim intSerial As Integer
                 For Each drDevice In dtDevices.Rows
                     If drDevice(0) = byDevice Then
                         drDevice("DisplayModus") = "RMS"
-                        intActualCh = drDevice(1)
+                        intSerial = drDevice(1)
                         Exit For
                     End If
                 Next
@@ -158,7 +158,7 @@ Partial Public Class frmMain
                     drChannel = dtChannels.Rows(i)
                     ' Every dtChannels row whose column 1 equals column 1 of the device row gets
                     ' the new mode in column 10.
-                    If CInt(drChannel(1)) = intActualCh Then
+                    If CInt(drChannel(1)) = intSerial Then
                         drChannel(10) = "RMS"
                     End If
                 Next
@@ -199,11 +199,11 @@ Partial Public Class frmMain
 
                 'Devices-Table updaten
                 Dim drDevice As DataRow
-                Dim intActualCh As Integer
+                Dim intSerial As Integer
                 For Each drDevice In dtDevices.Rows
                     If drDevice(0) = byDevice Then
                         drDevice("DisplayModus") = "PEAK"
-                        intActualCh = drDevice(1)
+                        intSerial = drDevice(1)
                         Exit For
                     End If
                 Next
@@ -213,7 +213,7 @@ Partial Public Class frmMain
                 Dim i As Integer
                 For i = 0 To dtChannels.Rows.Count - 1
                     drChannel = dtChannels.Rows(i)
-                    If CInt(drChannel(1)) = intActualCh Then
+                    If CInt(drChannel(1)) = intSerial Then
                         drChannel(10) = "PEAK"
                     End If
                 Next
@@ -537,10 +537,10 @@ Partial Public Class frmMain
 
         'Case Ok
         'Namen ändern 
-        Dim byNBT As Byte = CByte(txtNBR.Text) * 8
+        Dim byNBR As Byte = CByte(txtNBR.Text) * 8
         Dim byReturn As Byte
         ' Only after the device accepts the name are the table and the display updated.
-        byReturn = (M208.SetDeviceName(byNBT, strResult))
+        byReturn = M208.SetDeviceName(byNBR, strResult)
         If byReturn = 0 Then
             'Prüfen ob Gerätelist leer ist
             If dtDevices.Rows.Count = 0 Then

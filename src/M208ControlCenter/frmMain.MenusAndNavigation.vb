@@ -117,7 +117,7 @@ Partial Public Class frmMain
                     Next iRow
                     ShowDevice(CByte(intSerNo), True)
                 Case "C"    ' Channel Node of the Device TreeNode on the Device-TreeView
-                    Dim strDeviceNode As String = tvDevices.SelectedNode.Parent.Name.ToString
+                    Dim strDeviceNode As String = tvDevices.SelectedNode.Parent.Name
                     ' The device number is only the last character of the parent node's name, so a
                     ' single digit 0-9. A non-digit there makes CByte throw, which reaches the
                     ' catch below and closes the form.
@@ -137,7 +137,7 @@ Partial Public Class frmMain
                         End If
                     End If
                 Case "K"    ' Channel Node of the Connections-TreeNode on the Device-TreeView
-                    Dim strDeviceNode As String = tvDevices.SelectedNode.Parent.Name.ToString
+                    Dim strDeviceNode As String = tvDevices.SelectedNode.Parent.Name
                     Dim bytDevice As Byte = CByte(strDeviceNode.Substring(strDeviceNode.Length - 1))
                     ' Same rule as for "C" nodes: byDevice must be set before SelectTab(1),
                     ' because the tab handler refreshes from it. On tab 1, the work is done here
@@ -344,10 +344,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    ''' <summary>
-    ''' Despite its name, this handler reacts to a single click on the tray icon.
-    ''' </summary>
-    Private Sub niMain_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles niMain.Click
+    Private Sub niMain_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles niMain.Click
         Me.Activate()
     End Sub
 
@@ -362,11 +359,11 @@ Partial Public Class frmMain
             niMain.Visible = False
         Else
             SaveIni()
-            Dim strTmp As String
-            strTmp = SaveTempLogFile()
+            Dim strLogFile As String
+            strLogFile = SaveTempLogFile()
             ' "EMPTY" means no log was written. Any other return value is shown after the
             ' saved-log message.
-            If strTmp <> "EMPTY" Then MessageBox.Show(My.Resources.strSavedTempLogFile & vbCrLf & strTmp, "M208 Control Center", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If strLogFile <> "EMPTY" Then MessageBox.Show(My.Resources.strSavedTempLogFile & vbCrLf & strLogFile, "M208 Control Center", MessageBoxButtons.OK, MessageBoxIcon.Information)
             niMain.Visible = False
         End If
     End Sub

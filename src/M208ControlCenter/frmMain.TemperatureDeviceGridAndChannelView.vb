@@ -105,7 +105,7 @@ Partial Public Class frmMain
             ' Rotation happens at 1024*1024 = 1,048,576 characters, for read errors as well. The
             ' old text ends with "EOF" and is saved. The new log starts with the saved file name
             ' and a fresh header row.
-            If strTempProtokoll.Length >= Int(1024 * 1024) Then
+            If strTempProtokoll.Length >= 1024 * 1024 Then
                 strTempProtokoll &= "EOF"
                 strFilename = SaveTempLogFile()
                 strTempProtokoll = "Former Events saved under: " & strFilename & vbCrLf
@@ -224,7 +224,7 @@ Partial Public Class frmMain
 
         For Each ctrl In ctrls
 
-            name = (ctrl.Name).ToString()
+            name = ctrl.Name
 
             Select Case True
                 Case name.Contains("txtFilterCh")
@@ -298,8 +298,8 @@ Partial Public Class frmMain
 
         Dim rowChannels As DataRow
         Dim rowDevice As DataRow
-        Dim iChaN As Integer
-        Dim bSender As Boolean
+        Dim iLocalCh As Integer
+        Dim bLockAll As Boolean
 
         ' bSet stays False while SetChannels fills the controls and is set back to True only after
         ' all channels are done.
@@ -310,7 +310,7 @@ Partial Public Class frmMain
             If rowDevice(0) = byDevice Then
                 ' Column 13 is read from the row of the currently shown device (byDevice), not
                 ' from the Device argument.
-                bSender = rowDevice(13)
+                bLockAll = rowDevice(13)
                 Exit For
             End If
         Next
@@ -323,8 +323,8 @@ Partial Public Class frmMain
                 If rowChannels(0) = j Then
                     ' This gives the local channel number 1–8, e.g. global channel 19 on device 3
                     ' becomes 3.
-                    iChaN = j - 8 * (Device - 1)
-                    SetChannels(rowChannels, j, iChaN, tpDeviceChannels.Controls, bSender)
+                    iLocalCh = j - 8 * (Device - 1)
+                    SetChannels(rowChannels, j, iLocalCh, tpDeviceChannels.Controls, bLockAll)
                     Exit For
                 End If
             Next
@@ -340,15 +340,15 @@ Partial Public Class frmMain
 
         Dim rowChannels As DataRow
         Dim rowDevice As DataRow
-        Dim iChaN As Integer
-        Dim bSender As Boolean
+        Dim iLocalCh As Integer
+        Dim bLockAll As Boolean
 
         bSet = False
 
         For i As Integer = 0 To dtDevices.Rows.Count - 1
             rowDevice = dtDevices.Rows(i)
             If rowDevice(0) = byDevice Then
-                bSender = rowDevice(13)
+                bLockAll = rowDevice(13)
                 Exit For
             End If
         Next
@@ -358,8 +358,8 @@ Partial Public Class frmMain
             If rowChannels(0) = ChNr Then
                 ' The local number is computed from byDevice, so ChNr must belong to the shown
                 ' device. For example, channel 19 with byDevice 3 gives 3.
-                iChaN = ChNr - 8 * (byDevice - 1)
-                SetChannels(rowChannels, ChNr, iChaN, tpDeviceChannels.Controls, bSender)
+                iLocalCh = ChNr - 8 * (byDevice - 1)
+                SetChannels(rowChannels, ChNr, iLocalCh, tpDeviceChannels.Controls, bLockAll)
                 Exit For
             End If
         Next

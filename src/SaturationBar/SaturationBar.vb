@@ -28,7 +28,7 @@ Public Class SaturationBar
     Private Sub PaintBackground()
         Dim objBitmapCanvas As Bitmap
         Dim objCanvasBuffer As Graphics
-        Dim intFarbeBackGround As Integer
+        Dim intBarWidth As Integer
         Dim rectRec As Rectangle
 
         ' Bitmap cannot be created with a zero width or height, so a collapsed control keeps its
@@ -45,20 +45,20 @@ Public Class SaturationBar
             Case Is <= 5
                 ' The fill width is that share of the control width, e.g. 40 on a 200 px bar gives
                 ' 80 px.
-                intFarbeBackGround = CInt((varValueMomWert / 100) * Me.Width)
-                rectRec = New Rectangle(0, 0, intFarbeBackGround, Me.Height)
+                intBarWidth = CInt((varValueMomWert / 100) * Me.Width)
+                rectRec = New Rectangle(0, 0, intBarWidth, Me.Height)
                 objCanvasBuffer.FillRectangle(Brushes.Yellow, rectRec)
-                objCanvasBuffer.DrawLine(Pens.Black, intFarbeBackGround, 0, intFarbeBackGround, Me.Height)
+                objCanvasBuffer.DrawLine(Pens.Black, intBarWidth, 0, intBarWidth, Me.Height)
             Case Is <= 90
-                intFarbeBackGround = CInt((varValueMomWert / 100) * Me.Width)
-                rectRec = New Rectangle(0, 0, intFarbeBackGround, Me.Height)
+                intBarWidth = CInt((varValueMomWert / 100) * Me.Width)
+                rectRec = New Rectangle(0, 0, intBarWidth, Me.Height)
                 objCanvasBuffer.FillRectangle(Brushes.LimeGreen, rectRec)
-                objCanvasBuffer.DrawLine(Pens.Black, intFarbeBackGround, 0, intFarbeBackGround, Me.Height)
+                objCanvasBuffer.DrawLine(Pens.Black, intBarWidth, 0, intBarWidth, Me.Height)
             Case Is <= 100
-                intFarbeBackGround = CInt((varValueMomWert / 100) * Me.Width)
-                rectRec = New Rectangle(0, 0, intFarbeBackGround, Me.Height)
+                intBarWidth = CInt((varValueMomWert / 100) * Me.Width)
+                rectRec = New Rectangle(0, 0, intBarWidth, Me.Height)
                 objCanvasBuffer.FillRectangle(Brushes.Red, rectRec)
-                objCanvasBuffer.DrawLine(Pens.Black, intFarbeBackGround, 0, intFarbeBackGround, Me.Height)
+                objCanvasBuffer.DrawLine(Pens.Black, intBarWidth, 0, intBarWidth, Me.Height)
         End Select
         ' The bitmap of the previous paint is released once the new one is shown.
         Dim objOldImage As Image = Me.BackgroundImage
