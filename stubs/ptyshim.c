@@ -1,9 +1,9 @@
 /*
  * Stand-in for a real RS-232 port: LD_PRELOAD shim that lets Mono's SerialPort open the
- * pseudo-terminal of the M208 device stand-in (stubs/m208-device.sh), see
- * ../shared/m208-protocol.md Appendix A. The library opens its port at 7 data bits, even parity;
- * a Linux pty only takes 8 bits without parity and has no modem lines. So tcsetattr asks for
- * CS8 without parity, and the TIOCM* ioctls that a pty refuses report success.
+ * pseudo-terminal of the M208 device stand-in (stubs/m208-device.sh). The library opens its
+ * port at 7 data bits, even parity; a Linux pty only takes 8 bits without parity and has no
+ * modem lines. So tcsetattr asks for CS8 without parity, and the TIOCM* ioctls that a pty
+ * refuses report success.
  * Built by stubs/m208-device.sh: gcc -shared -fPIC -o ptyshim.so ptyshim.c -ldl
  */
 #define _GNU_SOURCE

@@ -1,9 +1,9 @@
 ''' <summary>
 ''' Stand-in for the M208 measuring amplifier, a device that can't be had here. It opens its end of
 ''' a pseudo-terminal pair (stubs/m208-device.sh makes the pair with socat) and answers the commands
-''' of the M208 library in the layouts of ../shared/m208-protocol.md, from state it keeps per device
-''' and per channel. Devices 1..n have 8 channels each (device d: channels 8d-7..8d); channels 1 and
-''' 2 of every device carry TEDS.
+''' of the M208 library in the layouts the library and the program slice, from state it keeps per
+''' device and per channel. Devices 1..n have 8 channels each (device d: channels 8d-7..8d);
+''' channels 1 and 2 of every device carry TEDS.
 ''' Usage: mono M208Device.exe PORT [SERIAL ...]   (default serials 123456 234567)
 ''' </summary>
 Module M208Device

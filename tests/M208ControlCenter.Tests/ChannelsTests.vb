@@ -72,7 +72,7 @@ Public Class ChannelsProgram
     End Sub
 End Class
 
-''' <summary>C1-C12: the Device Channels tab, the live values, F9-F12 and the Channels grid.</summary>
+''' <summary>The Device Channels tab, the live values, F9-F12 and the Channels grid.</summary>
 <Collection("Program")>
 Public Class ChannelsTests
     Implements IClassFixture(Of ChannelsProgram)
@@ -122,7 +122,7 @@ Public Class ChannelsTests
     End Function
 
     <Fact>
-    Public Sub C1_ChannelsTabShowsTheDevicesChannelsAndRefreshes()
+    Public Sub ChannelsTabShowsTheDevicesChannelsAndRefreshes()
         P.Reset(10)
         P.Device.SetChannelDisplayUnit(10, M208.DisplayUnit.acceleration)
         P.Device.SetSensitivity(10, 10)
@@ -162,7 +162,7 @@ Public Class ChannelsTests
     <InlineData("cbxHPCh4", 1, 23, "1", "HighpassActiv", "True")>
     <InlineData("rbIEPEON4", 0, 19, "1", "IEPE", "True")>
     <InlineData("rbAlarmOnCh4", 0, 25, "1", "Relais", "True")>
-    Public Sub C2to8_ChannelSettingIsSentStoredAndShown(ByVal name As String, ByVal value As Integer, ByVal field As Integer, ByVal sent As String, ByVal column As String, ByVal stored As String)
+    Public Sub ChannelSettingIsSentStoredAndShown(ByVal name As String, ByVal value As Integer, ByVal field As Integer, ByVal sent As String, ByVal column As String, ByVal stored As String)
         P.Reset(12)
         Open(2)
         Dim read As Func(Of Integer) =
@@ -187,7 +187,7 @@ Public Class ChannelsTests
     End Sub
 
     <Fact>
-    Public Sub C2to8_DeviceErrorShowsMessageAndRedrawsTheChannel()
+    Public Sub ChannelDeviceErrorShowsMessageAndRedrawsTheChannel()
         P.Reset(12)
         Open(2)
         StandIn("stop")
@@ -205,7 +205,7 @@ Public Class ChannelsTests
     End Sub
 
     <Fact>
-    Public Sub C6_SensitivityInputRefusesVAndBadEntriesAndSendsTheValue()
+    Public Sub SensitivityInputRefusesVAndBadEntriesAndSendsTheValue()
         P.Reset(12)
         Open(2)
         Dim click As Action = Sub() Raise(F.txtSenCH4, "OnClick", EventArgs.Empty)
@@ -226,7 +226,7 @@ Public Class ChannelsTests
     End Sub
 
     <Fact>
-    Public Sub C9_ThresholdInputSendsTheValueAndRefusesText()
+    Public Sub ThresholdInputSendsTheValueAndRefusesText()
         P.Reset(12)
         Open(2)
         Dim click As Action = Sub() Raise(F.txtTHCh4, "OnClick", EventArgs.Empty)
@@ -249,7 +249,7 @@ Public Class ChannelsTests
     End Sub
 
     <Fact>
-    Public Sub C10_TimerShowsValueUnitAlarmColourAndSaturation()
+    Public Sub TimerShowsValueUnitAlarmColourAndSaturation()
         P.Reset(11)
         P.Reset(12)
         P.Device.SetChannelDisplayUnit(11, M208.DisplayUnit.acceleration)
@@ -287,7 +287,7 @@ Public Class ChannelsTests
     End Sub
 
     <Fact>
-    Public Sub C11_F9toF12CopyChannel1ToTheOthers()
+    Public Sub F9toF12CopyChannel1ToTheOthers()
         For channel As Byte = 2 To 8
             P.Touched.Add(channel)
             P.Device.SetMeasurement(channel, M208.Switch.ON)
@@ -332,7 +332,7 @@ Public Class ChannelsTests
     <InlineData(6, 23, "1")>
     <InlineData(12, 25, "1")>
     <InlineData(14, 19, "1")>
-    Public Sub C12_GridToggleColumnsSwitchTheChannel(ByVal column As Integer, ByVal field As Integer, ByVal sent As String)
+    Public Sub GridToggleColumnsSwitchTheChannel(ByVal column As Integer, ByVal field As Integer, ByVal sent As String)
         P.Reset(16)
         Open(2)
         Assert.Empty(GridClick(16, column))
@@ -341,7 +341,7 @@ Public Class ChannelsTests
     End Sub
 
     <Fact>
-    Public Sub C12_GridInputColumnsAskForSensitivityAndThreshold()
+    Public Sub GridInputColumnsAskForSensitivityAndThreshold()
         P.Reset(13)
         Open(2)
         Assert.Contains(Res.strChangeSensitivity, Shown(GridClick(13, 8)))
@@ -357,7 +357,7 @@ Public Class ChannelsTests
     End Sub
 
     <Fact>
-    Public Sub C12_GridColumnsLeadToTheirControlsAndDisplayMode()
+    Public Sub GridColumnsLeadToTheirControlsAndDisplayMode()
         P.Reset(13)
         Open(2)
         Dim pointsAt As Func(Of Control, Boolean) = Function(c) c.RectangleToScreen(c.ClientRectangle).Contains(Cursor.Position)
@@ -383,7 +383,7 @@ Public Class ChannelsTests
     End Sub
 
     <Fact>
-    Public Sub C12_LockedDeviceSendsNothing()
+    Public Sub GridOfALockedDeviceSendsNothing()
         P.Reset(13)
         Ui(Sub()
                F.tvDevices.SelectedNode = F.tnDevices

@@ -16,8 +16,8 @@ Public Class DevicesProgram
 End Class
 
 ''' <summary>
-''' B1-B14: the Devices tab of the default frmMain against the device stand-in on $M208_PORT. Every
-''' test begins with both stand-in devices (123456, 234567) loaded and device 1 shown.
+''' The Devices tab of the default frmMain against the device stand-in on $M208_PORT. Every test
+''' begins with both stand-in devices (123456, 234567) loaded and device 1 shown.
 ''' </summary>
 <Collection("Program")>
 Public Class DevicesTabTests
@@ -32,8 +32,8 @@ Public Class DevicesTabTests
     End Sub
 
     <Fact>
-    Public Sub B1_B3_LoadFillsEverythingClearEmptiesIt()
-        ' B3 by F7: tables, tree, serial list and port are emptied
+    Public Sub LoadFillsEverythingClearEmptiesIt()
+        ' Clear by F7: tables, tree, serial list and port are emptied
         Ui(Sub() F.tvDevices.SelectedNode = F.tnDevices.Nodes(1))
         Key(Keys.F7)
         Assert.Equal("0|0|0|0|0", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.dgvChannels.Rows.Count & "|" & F.dgvCalData.Rows.Count & "|" & F.tnDevices.Nodes.Count & "|" & F.cbSerNo.Items.Count))
@@ -63,13 +63,13 @@ Public Class DevicesTabTests
         Dim search As MethodInfo = GetType(frmMain).GetMethod("SearchDevices", BindingFlags.Instance Or BindingFlags.NonPublic)
         Assert.Contains("M208 devices found: 2.", Shown(Sub() search.Invoke(F, New Object() {Port, GlobalerCode.intBaudrate})))
         Assert.Equal("2|16|2", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.dgvChannels.Rows.Count & "|" & F.tnDevices.Nodes.Count))
-        ' B3 by its button
+        ' Clear by its button
         Ui(Sub() F.btnClear.PerformClick())
         Assert.Equal("0|0|", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.tnDevices.Nodes.Count & "|" & F.txtComPort.Text))
     End Sub
 
     <Fact>
-    Public Sub B2_RefreshRereadsTheDeviceAndDropsAnotherOne()
+    Public Sub RefreshRereadsTheDeviceAndDropsAnotherOne()
         ' a change made on the device itself shows after F6
         Ui(Sub() F.cbSerNo.SelectedIndex = 1)
         Assert.Equal(0, Library().SetKeylock(16, M208Libary.M208.Switch.ON))
@@ -98,7 +98,7 @@ Public Class DevicesTabTests
     End Sub
 
     <Fact>
-    Public Sub B4_LoadTedsFillsTheTedsColumns()
+    Public Sub LoadTedsFillsTheTedsColumns()
         Assert.Contains("TEDS sensors found: 4.", Shown(Sub() Key(Keys.F8)))
         Assert.Equal("00042|01232|A|07|12345602|Y|0002|ACCEL SENSOR|2D12345602000000|00001000250B123456000200CC",
                      Ui(Function() Cells(F.dgvChannels, 1, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24)))
@@ -107,7 +107,7 @@ Public Class DevicesTabTests
     End Sub
 
     <Fact>
-    Public Sub B5_B8_B10_B12_SettingsAreSentAndShown()
+    Public Sub DeviceSettingsAreSentAndShown()
         Ui(Sub() F.rbPEAK.Checked = True)
         Assert.Equal("PEAK|PEAK|PEAK", Ui(Function() Row(0, 5) & "|" & Cells(F.dgvChannels, 7, 10)) & "|" & Reported(1)(3))
         Ui(Sub() F.rbKLon.Checked = True)
@@ -137,7 +137,7 @@ Public Class DevicesTabTests
     End Sub
 
     <Fact>
-    Public Sub B9_RenameTakesTheCleanedNameAndCancelOrEmptyKeepIt()
+    Public Sub RenameTakesTheCleanedNameAndCancelOrEmptyKeepIt()
         Reply("OK", "Rig-1b")
         Ui(Sub() F.btnChangeName.PerformClick())
         Assert.Equal("RIG 1B|RIG 1B|RIG 1B", Ui(Function() F.txtName.Text & "|" & Row(0, 2)) & "|" & Reported(1)(0).Trim())
@@ -152,7 +152,7 @@ Public Class DevicesTabTests
     End Sub
 
     <Fact>
-    Public Sub B11_TemperatureIsReadAndColouredByTheLimits()
+    Public Sub TemperatureIsReadAndColouredByTheLimits()
         Ui(Sub() Click(F.txtTemp))
         Assert.Equal("25°C|25|Control", Ui(Function() F.txtTemp.Text & "|" & Row(0, 12) & "|" & F.txtTemp.BackColor.Name))
         Dim settings As frmEinstellungen = Nothing
@@ -175,7 +175,7 @@ Public Class DevicesTabTests
     End Sub
 
     <Fact>
-    Public Sub B13_TheShownDeviceIsPickedByListTreeAndGrid()
+    Public Sub TheShownDeviceIsPickedByListTreeAndGrid()
         Ui(Sub() F.cbSerNo.SelectedIndex = 1)
         Assert.Equal("2|M208 DEVICE 2|26°C", Ui(Function() F.txtNBR.Text & "|" & F.txtName.Text.Trim() & "|" & F.txtTemp.Text))
         Ui(Sub() F.tvDevices.SelectedNode = F.tnDevices.Nodes(0))
@@ -207,7 +207,7 @@ Public Class DevicesTabTests
     End Sub
 
     <Fact>
-    Public Sub B14_DeviceErrorsShowTheirMessageAndRollBack()
+    Public Sub DeviceErrorsShowTheirMessageAndRollBack()
         ' busy when the settings are read back after the shown channel changed: 7, the window stays
         StandInWith("M208_BUSY", "Y")
         Try
@@ -236,7 +236,7 @@ Public Class DevicesTabTests
             Key(Keys.F6)
             Ui(Sub() F.cbSerNo.SelectedIndex = 1)
             Assert.Contains("Invalid channel number.", Shown(Sub() Click(F.txtTemp)))
-            ' B1 with no device answering: "not found", and the old list is cleared
+            ' Load with no device answering: "not found", and the old list is cleared
             StandIn("stop")
             Assert.Contains("No M208 found.", Shown(Sub() Key(Keys.F5)))
             Assert.Equal("0|0", Ui(Function() F.dgvDevices.Rows.Count & "|" & F.tnDevices.Nodes.Count))

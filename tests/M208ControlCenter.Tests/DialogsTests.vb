@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Reflection
 Imports M208ControlCenter.My.Resources
 
-''' <summary>F1-F4: help, manual, About, version window and licence dialog.</summary>
+''' <summary>Help, manual, About, version window and licence dialog.</summary>
 <Collection("Program")>
 Public Class DialogsTests
 

@@ -1,7 +1,7 @@
 Imports M208Libary
 
 ''' <summary>
-''' G1, G2: the public calls of class M208 against the device stand-in (stubs/m208-device.sh, default
+''' The public calls of class M208 against the device stand-in (stubs/m208-device.sh, default
 ''' devices 123456 and 234567). Every test puts back what it changed on the stand-in.
 ''' </summary>
 <Collection("Program")>

@@ -1,6 +1,6 @@
 Imports System.Drawing
 
-''' <summary>H1: the SaturationBar draws 0-100 % as a yellow, green or red bar and clamps other values.</summary>
+''' <summary>The SaturationBar draws 0-100 % as a yellow, green or red bar and clamps other values.</summary>
 Public Class SaturationBarTests
 
     <Theory>

@@ -3,7 +3,7 @@ Imports System.IO
 Imports M208ControlCenter.My.Resources
 Imports M208ControlCenter.Tests.DialogsTests
 
-''' <summary>D1-D8 Settings dialog, E1-E2 temperature monitoring, A2-A4 settings file and tray icon.</summary>
+''' <summary>Settings dialog, temperature monitoring, settings file and tray icon.</summary>
 <Collection("Program")>
 Public Class SettingsTests
     Implements IDisposable

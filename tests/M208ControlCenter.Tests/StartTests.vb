@@ -2,7 +2,7 @@ Imports System.IO
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>A1: the program starts through its own start and creates its settings file.</summary>
+''' <summary>The program starts through its own start and creates its settings file.</summary>
 <Collection("Program")>
 Public Class StartTests
 
