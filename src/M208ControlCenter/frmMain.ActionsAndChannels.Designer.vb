@@ -9,7 +9,7 @@ Partial Public Class frmMain
 
 #Region " Windows Form Designer generated code "
 
-    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart2()
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeActionsAndChannels()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
         Me.lblSerNo.Size = New System.Drawing.Size(76, 13)
         Me.lblSerNo.TabIndex = 16

@@ -5,7 +5,7 @@ Partial Class frmMain
     'Kann mit dem Form-Designer modifiziert werden.
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializeChannelGroups()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
         Me.hpMain.SetShowHelp(Me.txtTHCh7, True)
         Me.txtTHCh7.Size = New System.Drawing.Size(41, 20)

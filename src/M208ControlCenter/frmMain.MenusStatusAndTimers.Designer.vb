@@ -2,7 +2,7 @@ Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart5()
+    Private Sub InitializeMenusStatusAndTimers()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
         Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle

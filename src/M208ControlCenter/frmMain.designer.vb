@@ -975,10 +975,10 @@ Partial Class frmMain
         Me.lblSerNo.Location = New System.Drawing.Point(189, 16)
         Me.lblSerNo.Name = "lblSerNo"
         Me.hpMain.SetShowHelp(Me.lblSerNo, True)
-        Me.InitializeComponentPart2()
-        Me.InitializeComponentPart3()
-        Me.InitializeComponentPart4()
-        Me.InitializeComponentPart5()
+        Me.InitializeActionsAndChannels()
+        Me.InitializeChannelGroups()
+        Me.InitializeChannelGroupsAndGrid()
+        Me.InitializeMenusStatusAndTimers()
     End Sub
 
 End Class
